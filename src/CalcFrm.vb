@@ -1,0 +1,187 @@
+Partial Public Class CalcFrm
+
+    ''' <summary>
+    ''' Each entry is a snapshot of the whole formula text after a keypad or column click, so Back
+    ''' can restore the earlier text. Collection indexes start at 1.
+    ''' </summary>
+    Private Segments As New Collection
+
+    'Types of Segments: Columns, Numbers, Operators, (, )
+
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+
+        If MainFrm.ColumnFormulas.Count = 0 Then Me.Dispose()
+
+        SortFormulas()
+
+        Me.Dispose()
+    End Sub
+
+    Private Sub SortFormulas()
+
+        Dim OutputArray(MainFrm.ColumnFormulas.Count - 1) As String
+
+        Dim e As Integer
+
+        For Each Formula As String In MainFrm.ColumnFormulas.Keys
+            ' Key and formula are joined as "column|formula" so they move together through the
+            ' sort, then are split apart below.
+            OutputArray(e) = Formula & "|" & MainFrm.ColumnFormulas.Item(Formula)
+            e += 1
+        Next
+
+        cBubbleSort(OutputArray)
+
+        ' Re-adding in sorted order is what gives ColumnFormulas its new order.
+        MainFrm.ColumnFormulas.Clear()
+
+        For e = 0 To UBound(OutputArray)
+            Dim FoundFormula() As String
+            FoundFormula = Split(OutputArray(e), "|")
+
+            MainFrm.ColumnFormulas.Add(FoundFormula(0), FoundFormula(1))
+        Next
+
+    End Sub
+
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        Me.Dispose()
+    End Sub
+
+    Private Sub Dialog2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        For Each Column As ColumnHeader In MainFrm.Grid1.Columns
+            If Column.Tag = "Number" Or Column.Tag = "Money" Then
+                CurrentColumns.Items.Add(Column.Text)
+                ColumnList.Items.Add(Column.Text)
+            End If
+        Next
+
+        If CurrentColumns.Items.Count = 0 Then MainFrm.ColumnFormulas.Clear()
+    End Sub
+
+    Private Sub Column_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CurrentColumns.SelectedIndexChanged
+        FormulaBox.Text = FormulaBox.Text & CurrentColumns.Text
+        Segments.Add(FormulaBox.Text)
+    End Sub
+
+    Private Sub Number_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button0.Click, Button1.Click, Button2.Click, Button3.Click, Button4.Click, Button5.Click, Button6.Click, Button7.Click, Button8.Click, Button9.Click
+        FormulaBox.Text = FormulaBox.Text & CType(sender, Button).Text
+        Segments.Add(FormulaBox.Text)
+    End Sub
+
+    Private Sub Operator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click, Button11.Click, Button12.Click, Button13.Click, Button14.Click, Button15.Click
+        FormulaBox.Text = FormulaBox.Text & " " & CType(sender, Button).Text & " "
+        Segments.Add(FormulaBox.Text)
+    End Sub
+
+    Private Sub BackBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackBtn.Click
+        On Error Resume Next
+        ' Segments(Count - 1) is the snapshot before the newest one, so this restores the text as
+        ' it was one click ago.
+        FormulaBox.Text = Segments(Segments.Count - 1)
+        Segments.Remove(Segments.Count)
+    End Sub
+
+    Private Sub cBubbleSort(ByRef inputArray As Object)
+
+        Dim i As Long
+        Dim j As Long
+
+        Dim tempFirst As String
+        Dim tempLast As Integer
+
+
+        For i = UBound(inputArray) To LBound(inputArray) Step -1
+
+            For j = LBound(inputArray) + 1 To i
+
+                If Not IsNumeric(inputArray(i)) Then
+
+                    ' Entries look like "Price| Qty * 2 " after Apply_Formula's padding, so the
+                    ' text before the first space is "Price|".
+                    tempLast = InStr(1, inputArray(i), " ")
+                    tempFirst = Strings.Left(inputArray(i), tempLast - 1)
+
+                    ' If the earlier entry contains that text, the two entries trade places.
+                    If InStr(1, inputArray(j - 1), tempFirst) > 0 Then
+                        SwapValues(inputArray(j - 1), inputArray(i))
+                    End If
+
+                End If
+            Next j
+        Next i
+
+    End Sub
+
+    Private Sub SwapValues(ByRef firstValue As Object, ByRef secondValue As Object)
+
+        Dim tempValue As Object
+
+        tempValue = firstValue
+        firstValue = secondValue
+        secondValue = tempValue
+
+    End Sub
+
+    Private Sub ColumnList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColumnList.SelectedIndexChanged
+        FormulaBox.Text = ""
+        If MainFrm.ColumnFormulas.ContainsKey(ColumnList.Text) Then
+            FormulaBox.Text = Trim(MainFrm.ColumnFormulas.Item(ColumnList.Text))
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The period is not added to Segments, so Back skips past it.
+    ''' </summary>
+    Private Sub PeriodBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PeriodBtn.Click
+        FormulaBox.Text = FormulaBox.Text & "."
+    End Sub
+
+
+    Private Sub ClearBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearBtn.Click
+        Segments.Clear()
+        FormulaBox.Text = ""
+    End Sub
+
+    Private Sub Apply_Formula(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
+
+        ' Removing first keeps Add from failing on an existing key. An empty box just leaves the
+        ' column without a formula.
+        If MainFrm.ColumnFormulas.ContainsKey(ColumnList.Text) Then MainFrm.ColumnFormulas.Remove(ColumnList.Text)
+
+        If FormulaBox.Text <> "" Then
+            FormulaBox.Text = Trim(FormulaBox.Text)
+            ' The padding puts a space before the first token, which cBubbleSort relies on. The
+            ' column list reload trims it off.
+            MainFrm.ColumnFormulas.Add(ColumnList.Text, " " & FormulaBox.Text & " ")
+        End If
+
+    End Sub
+
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
+
+        ' This is reset so the warning below reflects only this run.
+        MainFrm.bCalcErrors = False
+
+        If MsgBox("Are You Sure?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+
+            SortFormulas()
+
+
+            For Each RowItem As ListViewItem In MainFrm.Grid1.Items
+                ' The Totals row is skipped here and refilled once all rows are done.
+                If RowItem.Text <> "Totals" Then MainFrm.CalculateRow(RowItem)
+            Next
+
+            MainFrm.RecalculateTotals()
+
+            If MainFrm.bCalcErrors = True Then
+                MsgBox("Some rows did not calculate. They have been highlighted red.", MsgBoxStyle.Exclamation)
+            End If
+
+        End If
+
+    End Sub
+
+
+End Class
