@@ -35,9 +35,10 @@ Public Class LayoutFrm
                         MainFrm.ExtractArchive("/" & MyPix.Name)
                         ' A missing clip file leaves the gray box in place instead of stopping the
                         ' load.
-                        On Error Resume Next
-                        MyPix.Load(Application.StartupPath & "\" & MyPix.Name)
-                        On Error GoTo 0
+                        Try
+                            MyPix.Load(Application.StartupPath & "\" & MyPix.Name)
+                        Catch
+                        End Try
                     End If
                 Case "System.Windows.Forms.ComboBox"
                     Dim MyCBX As New ComboBox

@@ -12,7 +12,7 @@ Partial Public Class MainFrm
         ' classic look.
         Application.EnableVisualStyles()
 
-        Application.Run(New MainFrm)
+        Application.Run(My.Forms.MainFrm)
 
     End Sub
 

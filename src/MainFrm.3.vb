@@ -383,7 +383,7 @@ Partial Public Class MainFrm
             If myColumn.Index <> 0 Then myListView.Items("Totals").SubItems.Add("0")
         Next
 
-        AddHandler myListView.ColumnClick, AddressOf Sort_listview
+        AddHandler myListView.ColumnClick, AddressOf SearchGrid_ColumnClick
         SearchListView = myListView
     End Sub
 

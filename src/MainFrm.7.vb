@@ -256,6 +256,12 @@ Partial Public Class MainFrm
             MyTextBox.SelectionStart = Len(MyTextBox.Text)
         End If
     End Sub
+    Public Sub FormatMoney(MyTextBox)
+        If Not Grid1.Columns.ContainsKey(MyTextBox.Name) Then Exit Sub
+        If Grid1.Columns(MyTextBox.Name).Tag = "Money" And IsNumeric(MyTextBox.Text) Then
+            MyTextBox.Text = FormatCurrency(MyTextBox.Text, 2)
+        End If
+    End Sub
     Private Sub SearchBox_TextChanged(sender As System.Object, e As System.EventArgs) Handles SearchBox.TextChanged
         If Not Grid1.Columns.ContainsKey(ColumnsCmb.Text) Then Exit Sub
         If Grid1.Columns(ColumnsCmb.Text).Tag = "Date" Then DateFormatter(SearchBox)

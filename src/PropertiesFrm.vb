@@ -261,7 +261,7 @@ Skip:
                         ' and then "$12.50" under a US culture. Two characters or fewer get ".00"
                         ' appended, so "12" becomes "12.00". FormatCurrency uses the current
                         ' culture.
-                        temp = Left(temp, Len(i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text) - 2) & "." & Right(i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text, 2)
+                        temp = Strings.Left(temp, Len(i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text) - 2) & "." & Strings.Right(i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text, 2)
                         i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text = temp
                     Else
                         i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text = i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text & ".00"

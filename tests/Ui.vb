@@ -1,0 +1,84 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program as it runs itself, MainFrm.Main on a thread of its own, and runs each test's
+''' steps on that thread. Modal dialogs that a step opens are answered in turn from a timer.
+''' </summary>
+Public Module Ui
+    Private MainWindow As Form
+
+    ''' <summary>The window that Main runs, the one the user sees.</summary>
+    Public ReadOnly Property Main As MainFrm
+        Get
+            Start()
+            Return MainWindow
+        End Get
+    End Property
+
+    Private Sub Start()
+        If MainWindow IsNot Nothing Then Exit Sub
+        VisualDatabaseCreator.My.MySettings.Default.Auto_Open = False
+        Dim uiThread As New Threading.Thread(AddressOf MainFrm.Main) With {.IsBackground = True}
+        uiThread.SetApartmentState(Threading.ApartmentState.STA)
+        uiThread.Start()
+        Do Until Application.OpenForms.Count > 0 AndAlso Application.OpenForms(0).IsHandleCreated
+            Threading.Thread.Sleep(50)
+        Loop
+        MainWindow = Application.OpenForms(0)
+    End Sub
+
+    ''' <summary>
+    ''' Runs steps on the program's thread. Each answer is handed the next modal dialog that opens;
+    ''' a dialog with no answer left is cancelled and fails the test, as does an answer left over.
+    ''' </summary>
+    Public Sub Run(ByVal steps As Action, ParamArray answers As Action(Of Form)())
+        Start()
+        Dim failure As Exception = Nothing
+        Dim pending As New Queue(Of Action(Of Form))(answers)
+        MainWindow.Invoke(Sub()
+                              Dim answered As New HashSet(Of Form)
+                              Dim timer As New Timer With {.Interval = 100}
+                              AddHandler timer.Tick,
+                                  Sub()
+                                      answered.RemoveWhere(Function(f) Not f.Visible)
+                                      Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not answered.Contains(f))
+                                      If dialog Is Nothing Then Exit Sub
+                                      answered.Add(dialog)
+                                      If pending.Count = 0 Then
+                                          If failure Is Nothing Then failure = New Exception("Unexpected dialog: " & dialog.Text & " " & String.Join(" ", dialog.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                          dialog.DialogResult = DialogResult.Cancel
+                                      Else
+                                          Try
+                                              pending.Dequeue()(dialog)
+                                          Catch ex As Exception
+                                              If failure Is Nothing Then failure = ex
+                                          End Try
+                                      End If
+                                  End Sub
+                              timer.Start()
+                              Try
+                                  steps()
+                              Catch ex As Exception
+                                  If failure Is Nothing Then failure = ex
+                              End Try
+                              timer.Dispose()
+                          End Sub)
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+        Assert.True(pending.Count = 0, pending.Count & " dialog(s) expected but not shown")
+    End Sub
+
+    ''' <summary>Answers a message box, or closes any dialog, with the given result.</summary>
+    Public Function Reply(ByVal result As DialogResult) As Action(Of Form)
+        Return Sub(dialog) dialog.DialogResult = result
+    End Function
+
+    ''' <summary>Types into an input box or a file dialog's name box and accepts it.</summary>
+    Public Function Type(ByVal text As String) As Action(Of Form)
+        Return Sub(dialog)
+                   Dim box As Control = dialog.Controls.OfType(Of TextBox).FirstOrDefault()
+                   If box Is Nothing Then box = dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                   box.Text = text
+                   CType(dialog.AcceptButton, Button).PerformClick()
+               End Sub
+    End Function
+End Module
