@@ -72,9 +72,9 @@ Partial Public Class MainFrm
 
         End If
 
-        ' This runs after sFile is resolved, so auto-open loads the command-line file when one was
-        ' passed.
-        If My.Settings.Auto_Open = True Then
+        ' This runs after sFile is resolved, so a file passed on the command line is opened, and
+        ' otherwise, with auto-open, the last file.
+        If My.Settings.Auto_Open = True Or My.Application.CommandLineArgs.Count > 0 Then
 
             OpenFile(True)
 

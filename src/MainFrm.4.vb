@@ -44,9 +44,8 @@ Partial Public Class MainFrm
         Dim iX, iY As Integer
 
         On Error GoTo ErrorHandler
-        If bAuto = True Then
-            sFile = My.Settings.Default_File
-        Else
+        ' bAuto opens sFile as it stands, without asking for a file.
+        If bAuto = False Then
             OpenFileDialog1.FileName = ""
             OpenFileDialog1.ShowDialog()
             If OpenFileDialog1.FileName = "" Then Exit Sub

@@ -314,7 +314,7 @@ ErrHandler:
 
         ' This sets the Modified property of the whole package, not of this one part.
         part.Package.PackageProperties.Modified = archiveFile.Modified
-        part.GetStream().Write(bytes, 0, bytes.Length)
+        part.GetStream(FileMode.Create).Write(bytes, 0, bytes.Length)
         archiveFile.Uri = uri
         package.Close()
         Return archiveFile

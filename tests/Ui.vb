@@ -5,9 +5,13 @@
 ''' steps on that thread. Modal dialogs that a step opens are answered in turn from a timer.
 ''' </summary>
 Public Module Ui
-    Private MainWindow As Form
+    Private MainWindow As Form = Nothing
 
-    ''' <summary>The window that Main runs, the one the user sees.</summary>
+    Sub New()
+        VisualDatabaseCreator.My.MySettings.Default.Auto_Open = False
+    End Sub
+
+    ''' <summary>The window that Main runs, the one the user sees; started again once closed.</summary>
     Public ReadOnly Property Main As MainFrm
         Get
             Start()
@@ -16,8 +20,7 @@ Public Module Ui
     End Property
 
     Private Sub Start()
-        If MainWindow IsNot Nothing Then Exit Sub
-        VisualDatabaseCreator.My.MySettings.Default.Auto_Open = False
+        If MainWindow IsNot Nothing AndAlso Not MainWindow.IsDisposed Then Exit Sub
         Dim uiThread As New Threading.Thread(AddressOf MainFrm.Main) With {.IsBackground = True}
         uiThread.SetApartmentState(Threading.ApartmentState.STA)
         uiThread.Start()
