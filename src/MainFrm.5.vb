@@ -74,9 +74,6 @@ Partial Public Class MainFrm
             Do While Not MyReader.EndOfData
                 Try
                     currentRow = MyReader.ReadFields()
-                    If MyReader.EndOfData = True Then
-                        Exit Do
-                    End If
                     Dim lstViewItem As New ListViewItem
                     sIndexKey = sIndexKey + 1
                     lstViewItem.Text = sIndexKey

@@ -839,7 +839,7 @@ Partial Class MainFrm
         Me.Controls.Add(Me.MenuStrip1)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
-        Me.IsMdiContainer = True
+        Me.IsMdiContainer = False
         Me.MainMenuStrip = Me.MenuStrip1
         Me.Name = "MainFrm"
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Show

@@ -74,4 +74,69 @@ Public Class FileTests
         Assert.Equal({"Index", "Name"}, Main.Grid1.Columns.Cast(Of ColumnHeader).Select(Function(c) c.Text))
     End Sub
 
+    <Fact>
+    Public Sub ImportCsvMakesANewDatabaseWithTheHeaderAndTypesItAsksFor()
+        Dim sCsv As String = NewPath("fruit.csv")
+        IO.File.WriteAllText(sCsv, "Name;Price;Qty" & vbCrLf & "Apple;250;3" & vbCrLf & "Pear;1.5;4" & vbCrLf)
+        Dim sFile As String = NewPath("imported.vdc")
+        Run(Sub() Main.ImportToolStripMenuItem.PerformClick(),
+            Type(sCsv), Reply(DialogResult.OK), Type(sFile), Type(";"),
+            Reply(DialogResult.Yes), Reply(DialogResult.Yes),
+            Reply(DialogResult.No), Reply(DialogResult.No), Reply(DialogResult.No),
+            Reply(DialogResult.Yes), Reply(DialogResult.Yes),
+            Reply(DialogResult.Yes), Reply(DialogResult.No))
+        Assert.Equal(sFile, Main.sFile)
+        Assert.True(IO.File.Exists(sFile))
+        Assert.Equal({"Index:Index", "Name:Text", "Price:Money", "Qty:Number"}, Main.Grid1.Columns.Cast(Of ColumnHeader).Select(Function(c) c.Text & ":" & c.Tag))
+        Assert.Equal({"1|Name|Price|Qty", "2|Apple|$2.50|3", "3|Pear|1.5|4", "Totals||0|0|0"}, Rows())
+    End Sub
+
+    <Fact>
+    Public Sub ImportStopsWhenTheDelimiterPromptIsCancelled()
+        Dim sCsv As String = NewPath("cancelled.csv")
+        IO.File.WriteAllText(sCsv, "Name,Qty" & vbCrLf & "Apple,3" & vbCrLf)
+        Run(Sub() Main.ImportToolStripMenuItem.PerformClick(),
+            Type(sCsv), Reply(DialogResult.OK), Type(NewPath("cancelled.vdc")), Reply(DialogResult.Cancel))
+        Assert.Empty(Main.Grid1.Items)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAsWritesTheDatabaseUnderANewName()
+        NewDatabase("first.vdc", "Name:Text")
+        AddRecords({"Apple"})
+        Dim sFile As String = NewPath("second.vdc")
+        Run(Sub() Main.SaveAsToolStripMenuItem.PerformClick(), Type(sFile))
+        Run(Sub() Main.OpenToolStripButton.PerformClick(), Type(sFile))
+        Assert.Equal({"1|Apple", "Totals|"}, Rows())
+    End Sub
+
+    <Fact>
+    Public Sub SaveSearchResultsWritesTheSearchTabAsADatabaseOfItsOwn()
+        Dim sFile As String = NewDatabase("search.vdc", "Name:Text", "Qty:Number")
+        AddRecords({"Apple", "3"}, {"Pear", "4"}, {"Apricot", "5"})
+        Dim sResults As String = NewPath("results.vdc")
+        Run(Sub()
+                Main.ColumnsCmb.SelectedItem = "Name"
+                Main.SearchTypeCombo.SelectedIndex = 0
+                Main.SearchBox.Text = "ap"
+                Main.NewTabToolStripMenuItem.PerformClick()
+                Main.SaveSearchResultsToolStripMenuItem.PerformClick()
+            End Sub, Type(sResults))
+        Assert.Equal(sFile, Main.sFile)
+        Run(Sub() Main.OpenToolStripButton.PerformClick(), Type(sResults))
+        Assert.Equal({"1|Apple|3", "2|Apricot|5", "Totals|0|8"}, Rows())
+    End Sub
+
+    <Fact>
+    Public Sub ExitAsksToSaveAndStoresTheFileForTheNextStart()
+        Dim sFile As String = NewDatabase("exit.vdc", "Name:Text")
+        AddRecords({"Apple"})
+        Dim window As MainFrm = Main
+        Run(Sub() Main.ExitToolStripMenuItem.PerformClick(), Reply(DialogResult.Yes))
+        Assert.True(window.IsDisposed)
+        Assert.Equal(sFile, VisualDatabaseCreator.My.MySettings.Default.Default_File)
+        Run(Sub() Main.OpenToolStripButton.PerformClick(), Type(sFile))
+        Assert.Equal({"1|Apple", "Totals|"}, Rows())
+    End Sub
+
 End Class

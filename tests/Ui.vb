@@ -32,7 +32,8 @@ Public Module Ui
 
     ''' <summary>
     ''' Runs steps on the program's thread. Each answer is handed the next modal dialog that opens;
-    ''' a dialog with no answer left is cancelled and fails the test, as does an answer left over.
+    ''' a dialog with no answer left is cancelled and fails the test, as do an answer left over and a
+    ''' main window left disabled.
     ''' </summary>
     Public Sub Run(ByVal steps As Action, ParamArray answers As Action(Of Form)())
         Start()
@@ -61,6 +62,13 @@ Public Module Ui
                               timer.Start()
                               Try
                                   steps()
+                                  ' A dialog may follow a step that only posts a message, as Close does.
+                                  Dim waitUntil As Date = Now.AddSeconds(5)
+                                  Do While pending.Count > 0 And Now < waitUntil
+                                      Application.DoEvents()
+                                      Threading.Thread.Sleep(10)
+                                  Loop
+                                  If Not MainWindow.IsDisposed And Not MainWindow.Enabled Then Throw New Exception("The main window was left disabled.")
                               Catch ex As Exception
                                   If failure Is Nothing Then failure = ex
                               End Try
