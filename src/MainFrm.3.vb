@@ -244,14 +244,38 @@ Partial Public Class MainFrm
         LayoutElements.Clear()
         TotaledColumns.Clear()
         EntryOptions.Clear()
-        FavoriteSearchesToolStripMenuItem.DropDownItems.Clear()
-        ' These two fixed entries come first in the menu and are left out when saving.
-        FavoriteSearchesToolStripMenuItem.DropDownItems.Add("Clear Favorites")
-        FavoriteSearchesToolStripMenuItem.DropDownItems.Add("-")
+        ClearFavorites()
 
         ReportTitle = ""
         LockPass = ""
         sIndexKey = 0
+    End Sub
+
+    Private Sub ClearFavorites()
+        FavoriteSearchesToolStripMenuItem.DropDownItems.Clear()
+        ' These two fixed entries come first in the menu and are left out when saving.
+        FavoriteSearchesToolStripMenuItem.DropDownItems.Add("Clear Favorites")
+        FavoriteSearchesToolStripMenuItem.DropDownItems.Add("-")
+    End Sub
+
+    Private Sub FavoriteSearchesToolStripMenuItem_DropDownItemClicked(ByVal sender As Object, ByVal e As ToolStripItemClickedEventArgs) Handles FavoriteSearchesToolStripMenuItem.DropDownItemClicked
+        If e.ClickedItem.Text = "Clear Favorites" Then
+            ClearFavorites()
+            Exit Sub
+        End If
+
+        ' A saved search reads "search type | column | entry", with "| second entry" for Between.
+        Dim sParts As String() = Split(e.ClickedItem.Text, " | ")
+        If UBound(sParts) < 2 Then Exit Sub
+        SearchTypeCombo.SelectedItem = sParts(0)
+        ColumnsCmb.SelectedItem = sParts(1)
+        SearchBox.Text = sParts(2)
+        If UBound(sParts) = 3 Then SearchBox2.Text = sParts(3)
+        QuickSearchResults(False, False)
+    End Sub
+
+    Private Sub ClearQuickSearchListToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ClearQuickSearchListToolStripMenuItem.Click
+        ClearFavorites()
     End Sub
 
     Public Sub Update_Header_Props()

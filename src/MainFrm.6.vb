@@ -295,6 +295,25 @@ Partial Public Class MainFrm : Inherits Form
         End If
     End Sub
 
+    Private Sub CellEditToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CellEditToolStripMenuItem.Click
+        ' CheckOnClick has already turned the check, which is the mode Grid1_MouseUp reads.
+        If Not CellEditToolStripMenuItem.Checked Then
+            CellEditBox.Visible = False
+            Grid1.FullRowSelect = True
+        End If
+    End Sub
+
+    Private Sub CellEditBox_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles CellEditBox.KeyDown
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        ' The row's old values leave the totals before the cell changes and its new ones join after.
+        UpdateTotals(Grid1, CellListItem, False)
+        CellListItem.SubItems(CellEditInt).Text = CellEditBox.Text
+        CalculateRow(CellListItem)
+        UpdateTotals(Grid1, CellListItem, True)
+        CellEditBox.Visible = False
+        UpdatePanels(1)
+    End Sub
+
     Private Sub Grid1_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Grid1.MouseUp
         Dim hitInfo As ListViewHitTestInfo
         Dim subItemIndex As Integer

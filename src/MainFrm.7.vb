@@ -55,7 +55,7 @@ Partial Public Class MainFrm
                             If CDate(Field) = CDate(SearchBox.Text.ToUpper) Then ShowResult(bHighlight, MyItem) 'MATCHED
                         End If
                         If bIsNumber Then
-                            If Field = SearchBox.Text.ToUpper Then ShowResult(bHighlight, MyItem) 'MATCHED
+                            If CDbl(Field) = CDbl(Mark1) Then ShowResult(bHighlight, MyItem) 'MATCHED
                         End If
 
                         If Not bIsDate And Not bIsNumber Then If Field = SearchBox.Text.ToUpper Then ShowResult(bHighlight, MyItem) 'MATCHED

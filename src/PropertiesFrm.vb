@@ -32,8 +32,10 @@ Public Class PropertiesFrm
     End Sub
 
     Private Sub PropertiesFrm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' A locked structure closes the dialog as soon as its message loop runs; closing during
+        ' Load itself would dispose the form before ShowDialog has shown it.
         If MainFrm.LockPass <> "" Then
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
         End If
         Update_Column_List()
     End Sub

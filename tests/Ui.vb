@@ -78,6 +78,11 @@ Public Module Ui
         Assert.True(pending.Count = 0, pending.Count & " dialog(s) expected but not shown")
     End Sub
 
+    ''' <summary>Raises a control's event as a user's action does, through its protected On... method.</summary>
+    Public Sub Raise(ByVal target As Control, ByVal onEvent As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(onEvent, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
+
     ''' <summary>Answers a message box, or closes any dialog, with the given result.</summary>
     Public Function Reply(ByVal result As DialogResult) As Action(Of Form)
         Return Sub(dialog) dialog.DialogResult = result
