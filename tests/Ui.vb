@@ -39,7 +39,8 @@ Public Module Ui
         Start()
         Dim failure As Exception = Nothing
         Dim pending As New Queue(Of Action(Of Form))(answers)
-        MainWindow.Invoke(Sub()
+        Dim done As New Threading.ManualResetEvent(False)
+        MainWindow.BeginInvoke(Sub()
                               Dim answered As New HashSet(Of Form)
                               Dim timer As New Timer With {.Interval = 100}
                               AddHandler timer.Tick,
@@ -52,11 +53,16 @@ Public Module Ui
                                           If failure Is Nothing Then failure = New Exception("Unexpected dialog: " & dialog.Text & " " & String.Join(" ", dialog.Controls.Cast(Of Control).Select(Function(c) c.Text)))
                                           dialog.DialogResult = DialogResult.Cancel
                                       Else
-                                          Try
-                                              pending.Dequeue()(dialog)
-                                          Catch ex As Exception
-                                              If failure Is Nothing Then failure = ex
-                                          End Try
+                                          ' Posted, so that dialogs the answer opens meet a timer free to tick.
+                                          Dim answer As Action(Of Form) = pending.Dequeue()
+                                          dialog.BeginInvoke(Sub()
+                                                                 Try
+                                                                     answer(dialog)
+                                                                 Catch ex As Exception
+                                                                     If failure Is Nothing Then failure = ex
+                                                                     If Not dialog.IsDisposed Then dialog.DialogResult = DialogResult.Cancel
+                                                                 End Try
+                                                             End Sub)
                                       End If
                                   End Sub
                               timer.Start()
@@ -73,7 +79,9 @@ Public Module Ui
                                   If failure Is Nothing Then failure = ex
                               End Try
                               timer.Dispose()
+                              done.Set()
                           End Sub)
+        If Not done.WaitOne(60000) Then Throw New TimeoutException("The steps did not finish; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Text)))
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
         Assert.True(pending.Count = 0, pending.Count & " dialog(s) expected but not shown")
     End Sub
