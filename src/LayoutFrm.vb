@@ -36,7 +36,7 @@ Public Class LayoutFrm
                         ' A missing clip file leaves the gray box in place instead of stopping the
                         ' load.
                         Try
-                            MyPix.Load(Application.StartupPath & "\" & MyPix.Name)
+                            MyPix.Load(IO.Path.Combine(Application.StartupPath, MyPix.Name))
                         Catch
                         End Try
                     End If
@@ -146,7 +146,9 @@ Public Class LayoutFrm
                     ' fixed image.
                     If MyRow.SubItems.Item(MainFrm.Grid1.Columns.Item(obj.Name).Index).Text <> Nothing Then
                         MainFrm.ExtractArchive("/" & MyRow.SubItems.Item(MainFrm.Grid1.Columns.Item(obj.Name).Index).Text)
-                        obj.Load(Application.StartupPath & "\" & MyRow.SubItems.Item(MainFrm.Grid1.Columns.Item(obj.Name).Index).Text)
+                        ' Image files are opened by the platform's own path rules, so the path is built
+                        ' with the platform's separator.
+                        obj.Load(IO.Path.Combine(Application.StartupPath, MyRow.SubItems.Item(MainFrm.Grid1.Columns.Item(obj.Name).Index).Text))
                     End If
                 ElseIf obj.GetType.ToString.Contains("Text") Then
                     obj.Text = MyRow.SubItems.Item(MainFrm.Grid1.Columns.Item(obj.Name).Index).Text
@@ -445,7 +447,8 @@ Public Class LayoutFrm
     End Sub
 
     Private Sub Delete_Button(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteObjectBtn.Click
-        If LockButton.Checked Then
+        ' In design mode (unlocked) Delete removes the selected element; on a locked form, the record.
+        If Not LockButton.Checked Then
             DesignBox.Controls.Remove(CurrentObject)
             tHandle.Visible = False
         Else
