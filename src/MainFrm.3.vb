@@ -318,6 +318,12 @@ Partial Public Class MainFrm
         PreviewDocument.Print()
     End Sub
 
+    Private Sub SelectedEntriesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SelectedEntriesToolStripMenuItem.Click
+        ' PreviewDocument_PrintPage prints only the selected rows while bSelected is set.
+        bSelected = True
+        PrintToolStripMenuItem_Click(sender, e)
+    End Sub
+
     Private Sub PrintPreviewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrintPreviewToolStripMenuItem.Click
         PrintPreviewDialog1.ClientSize = New System.Drawing.Size(800, 600)
 

@@ -1,0 +1,134 @@
+''' <summary>
+''' Printing on the stand-in PDF printer that stubs/printer.sh sets up: its pages land as PDF files
+''' under ~/PDF, read back with pdftotext.
+''' </summary>
+Public Class PrintTests
+
+    Private Shared ReadOnly PdfFolder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+
+    ''' <summary>Runs steps that print, then gives the text of the PDF they made.</summary>
+    Private Shared Function PrintedText(ByVal steps As Action, ParamArray answers As Action(Of Form)()) As String
+        IO.Directory.CreateDirectory(PdfFolder)
+        Dim before As String() = IO.Directory.GetFiles(PdfFolder)
+        Run(steps, answers)
+        Dim waitUntil As Date = Now.AddSeconds(30)
+        Dim sPdf As String = Nothing
+        Do While sPdf Is Nothing AndAlso Now < waitUntil
+            Threading.Thread.Sleep(250)
+            sPdf = IO.Directory.GetFiles(PdfFolder).Except(before).FirstOrDefault()
+        Loop
+        Assert.NotNull(sPdf)
+        Threading.Thread.Sleep(500)
+        Using pdftotext As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & sPdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Return pdftotext.StandardOutput.ReadToEnd()
+        End Using
+    End Function
+
+    ''' <summary>Sets the Spreadsheet Printing Options as a user picks them.</summary>
+    Private Shared Sub SetPrintOptions(ByVal sTitle As String, ByVal bInactive As Boolean, ByVal iFontSize As Integer, ParamArray columns As String())
+        Run(Sub() Main.SpreadToolStripMenuItem.PerformClick(),
+            Sub(dialog)
+                Dim options As PrintOptions = dialog
+                For i As Integer = 0 To options.PrintedList.Items.Count - 1
+                    options.PrintedList.SetItemChecked(i, columns.Contains(CStr(options.PrintedList.Items(i))))
+                Next
+                options.TitleBox.Text = sTitle
+                options.FontNumber.Value = iFontSize
+                options.PrintInactiveChk.Checked = bInactive
+                options.BoldChk.Checked = True
+                options.LinesChk.Checked = True
+                options.OK_Button.PerformClick()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PrintPutsTheTitleAndThePrintedColumnsOfTheActiveRowsOnThePrinter()
+        NewDatabase("print.vdc", "Name:Text", "Qty:Number", "Secret:Text")
+        AddRecords({"Apple", "2", "hidden"}, {"Pear", "3", "hidden"}, {"Fig", "4", "hidden"})
+        Run(Sub() Main.Grid1.Items(1).Checked = True)
+        SetPrintOptions("Fruit List", False, 10, "Name", "Qty")
+        Assert.Equal("Fruit List", Main.ReportTitle)
+
+        Dim sText As String = PrintedText(Sub() Main.PrintToolStripMenuItem.PerformClick(), Reply(DialogResult.OK))
+        Assert.Contains("Fruit List", sText)
+        Assert.Matches("Name\s+Qty", sText)
+        Assert.Matches("Apple\s+2", sText)
+        Assert.Matches("Fig\s+4", sText)
+        Assert.DoesNotContain("Pear", sText)
+        Assert.DoesNotContain("hidden", sText)
+    End Sub
+
+    <Fact>
+    Public Sub PrintPreviewLaysOutThePagesInThePreviewDialog()
+        NewDatabase("preview.vdc", "Name:Text")
+        AddRecords({"Apple"})
+        Run(Sub() Main.ToolStripButton3.PerformClick(),
+            Sub(dialog)
+                Assert.IsType(Of PrintPreviewDialog)(dialog)
+                dialog.Close()
+            End Sub)
+        Assert.Equal(2, Main.iPages)
+        Assert.Equal(Main.Grid1.Items.Count, Main.iRecord)
+    End Sub
+
+    <Fact>
+    Public Sub PagesFollowOnAndSelectedOrInactiveRowsAreLeftOut()
+        NewDatabase("pages.vdc", "Name:Text")
+        AddRecords(Enumerable.Range(1, 24).Select(Function(i) New String() {"Row" & i}).ToArray())
+        SetPrintOptions("", True, 72, "Name")
+        Dim pages As Func(Of Integer) = Function() CType(Main.PreviewDocument.PrintController, PreviewPrintController).GetPreviewPageInfo().Length
+        Try
+            Run(Sub() Main.PreviewDocument.PrintController = New PreviewPrintController())
+            Run(Sub() Main.PrintToolStripButton.PerformClick(), Reply(DialogResult.OK))
+            Dim iAll As Integer = pages()
+            Assert.True(iAll > 2, iAll & " pages")
+            Assert.Equal(iAll + 1, Main.iPages)
+            Assert.Equal(Main.Grid1.Items.Count, Main.iRecord)
+
+            Run(Sub()
+                    Main.Grid1.Items(3).Selected = True
+                    Main.Grid1.Items(20).Selected = True
+                    Main.SelectedEntriesToolStripMenuItem.PerformClick()
+                End Sub, Reply(DialogResult.OK))
+            Assert.Equal(1, pages())
+            Assert.False(Main.bSelected)
+
+            SetPrintOptions("", False, 72, "Name")
+            Run(Sub()
+                    For i As Integer = 0 To 15
+                        Main.Grid1.Items(i).Checked = True
+                    Next
+                    Main.PrintToolStripMenuItem.PerformClick()
+                End Sub, Reply(DialogResult.OK))
+            Assert.True(pages() < iAll, pages() & " of " & iAll & " pages")
+        Finally
+            Run(Sub() Main.PreviewDocument.PrintController = New StandardPrintController())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PageSetupOpensForTheGridsDocument()
+        NewDatabase("pagesetup.vdc", "Name:Text")
+        Run(Sub() Main.PageSetupToolStripMenuItem.PerformClick(), Reply(DialogResult.OK))
+        Assert.Same(Main.PreviewDocument, Main.PageSetupDialog1.Document)
+    End Sub
+
+    <Fact>
+    Public Sub FormViewPrintsAndPreviewsItsCanvas()
+        NewDatabase("formprint.vdc", "Name:Text")
+        AddRecords({"Apple"})
+        Dim sText As String = PrintedText(Sub() Main.ToolStripButton4.PerformClick(),
+            Sub(dialog)
+                Dim layout As LayoutFrm = dialog
+                layout.PrintToolStripButton.PerformClick()
+                layout.PrintPrevewToolStripMenuItem.PerformClick()
+                layout.Close()
+            End Sub,
+            Sub(dialog)
+                Assert.IsType(Of PrintPreviewDialog)(dialog)
+                dialog.Close()
+            End Sub)
+        Assert.NotNull(sText)
+    End Sub
+
+End Class
