@@ -15,7 +15,11 @@ Public Module Db
     ''' the Number and Money columns totalled.</summary>
     Public Function NewDatabase(ByVal name As String, ParamArray columns As String()) As String
         Dim sFile As String = NewPath(name)
-        Run(Sub() Main.NewToolStripMenuItem.PerformClick(),
+        ' Search tabs of earlier databases stay open, so the spreadsheet tab is picked again.
+        Run(Sub()
+                Main.TabControl1.SelectedIndex = 0
+                Main.NewToolStripMenuItem.PerformClick()
+            End Sub,
             Type(sFile),
             Sub(dialog)
                 Dim properties As PropertiesFrm = dialog
