@@ -24,10 +24,11 @@ Public Module Ui
         Dim uiThread As New Threading.Thread(AddressOf MainFrm.Main) With {.IsBackground = True}
         uiThread.SetApartmentState(Threading.ApartmentState.STA)
         uiThread.Start()
-        Do Until Application.OpenForms.Count > 0 AndAlso Application.OpenForms(0).IsHandleCreated
+        ' Forms of an earlier run, such as Mono's printing status forms, may still be listed.
+        Do While MainWindow Is Nothing OrElse MainWindow.IsDisposed
             Threading.Thread.Sleep(50)
+            MainWindow = Application.OpenForms.OfType(Of MainFrm).FirstOrDefault(Function(f) f.IsHandleCreated AndAlso Not f.IsDisposed)
         Loop
-        MainWindow = Application.OpenForms(0)
     End Sub
 
     ''' <summary>
@@ -81,7 +82,7 @@ Public Module Ui
                               timer.Dispose()
                               done.Set()
                           End Sub)
-        If Not done.WaitOne(60000) Then Throw New TimeoutException("The steps did not finish; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Text)))
+        If Not done.WaitOne(60000) Then Throw New TimeoutException("The steps did not finish; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Text & If(f.Modal, " modal", "") & If(f.Visible, " visible", ""))))
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
         Assert.True(pending.Count = 0, pending.Count & " dialog(s) expected but not shown")
     End Sub
