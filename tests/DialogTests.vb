@@ -81,6 +81,7 @@ Public Class DialogTests
                          End Sub),
             Sub(dialog)
                 Dim options As EntryOptionsFrm = dialog
+                Assert.Equal(sColumn, options.ColumnLbl.Text)
                 options.OptionsBox.Controls.Cast(Of RadioButton).First(Function(o) CStr(o.Tag) = sKind).Checked = True
                 options.ValuesBox.Text = sValues
                 options.OK_Button.PerformClick()
