@@ -21,25 +21,23 @@ Public Class EntryOptionsFrm
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Dim sColumn As String = PropertiesFrm.EntryColumn
-        Dim sEntry As String = ""
+        Dim sKind As String = OptionsBox.Controls.Cast(Of RadioButton).First(Function(Opt) Opt.Checked).Tag
+        Dim sEntry As String = sColumn & "|" & sKind
 
-        For Each Opt As RadioButton In OptionsBox.Controls
-            If Opt.Checked Then sEntry = sColumn & "|" & Opt.Tag
-        Next
-        Select Case sEntry
-            Case sColumn & "|LIST"
+        Select Case sKind
+            Case "LIST"
                 ' Each line is one choice; blank lines are left out.
                 For Each sLine As String In ValuesBox.Lines
                     If Trim(sLine) <> "" Then sEntry = sEntry & "|" & Trim(sLine)
                 Next
-            Case sColumn & "|SERIAL"
+            Case "SERIAL"
                 sEntry = sEntry & "|" & Val(ValuesBox.Text)
-            Case sColumn & "|STATIC"
+            Case "STATIC"
                 sEntry = sEntry & "|" & Trim(ValuesBox.Text)
         End Select
 
         MainFrm.EntryOptions.Remove(sColumn)
-        If sEntry <> sColumn & "|" Then MainFrm.EntryOptions.Add(sColumn, sEntry)
+        If sKind <> "" Then MainFrm.EntryOptions.Add(sColumn, sEntry)
         Me.Close()
     End Sub
 
