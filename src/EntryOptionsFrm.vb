@@ -9,6 +9,8 @@ Public Class EntryOptionsFrm
     Private Sub EntryOptionsFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sColumn As String = PropertiesFrm.EntryColumn
         ColumnLbl.Text = sColumn
+        ' The dialog is shown again for other columns, so values from the last one are cleared.
+        ValuesBox.Text = ""
         NoneOpt.Checked = True
         If Not MainFrm.EntryOptions.ContainsKey(sColumn) Then Exit Sub
 
