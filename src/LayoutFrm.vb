@@ -141,6 +141,8 @@ Public Class LayoutFrm
             For Each obj In DesignBox.Controls
                 If obj.GetType.ToString.Contains("Picture") And obj.Tag <> "Clip" Then
                     obj.Image = Nothing
+                    ' Update and Add store the picture's Text, so it holds the shown record's cell.
+                    obj.Text = MyRow.SubItems.Item(MainFrm.Grid1.Columns.Item(obj.Name).Index).Text
                     ' A picture bound to a column holds an image file name in its cell. That file
                     ' is extracted next to the executable and then loaded. Clip art keeps its
                     ' fixed image.

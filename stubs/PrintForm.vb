@@ -27,12 +27,8 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
             Dim image As New Bitmap(printForm.ClientSize.Width, printForm.ClientSize.Height)
             Using g As Graphics = Graphics.FromImage(image)
                 g.Clear(printForm.BackColor)
+                DrawControls(printForm, printForm, g, printForm.ClientRectangle)
             End Using
-            ' The last control in the collection is at the back, so it is drawn first.
-            For i As Integer = printForm.Controls.Count - 1 To 0 Step -1
-                Dim child As Control = printForm.Controls(i)
-                If child.Visible AndAlso child.Width > 0 AndAlso child.Height > 0 Then child.DrawToBitmap(image, child.Bounds)
-            Next
 
             Using document As New PrintDocument()
                 document.DocumentName = DocumentName
@@ -56,6 +52,30 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
             End Using
             image.Dispose()
         End Sub
+
+        ' Mono's DrawToBitmap paints a control without the controls inside it, so each control is
+        ' drawn and then its own children at their place on the form, clipped to what their parent
+        ' shows. The last control in a collection is at the back, so it is drawn first.
+        Private Shared Sub DrawControls(ByVal parent As Control, ByVal printForm As Form, ByVal g As Graphics, ByVal clip As Rectangle)
+            For i As Integer = parent.Controls.Count - 1 To 0 Step -1
+                Dim child As Control = parent.Controls(i)
+                If IsShown(child) AndAlso child.Width > 0 AndAlso child.Height > 0 Then
+                    Using picture As New Bitmap(child.Width, child.Height)
+                        child.DrawToBitmap(picture, New Rectangle(Point.Empty, child.Size))
+                        g.SetClip(clip)
+                        g.DrawImageUnscaled(picture, printForm.PointToClient(parent.PointToScreen(child.Location)))
+                    End Using
+                    DrawControls(child, printForm, g, Rectangle.Intersect(clip, New Rectangle(printForm.PointToClient(child.PointToScreen(Point.Empty)), child.ClientSize)))
+                End If
+            Next
+        End Sub
+
+        ' Visible is False for every control of a hidden form, and Form View hides itself before a
+        ' preview, so the control's own setting is read: Mono's VisibleInternal where it is there.
+        Private Shared Function IsShown(ByVal control As Control) As Boolean
+            Dim own As System.Reflection.PropertyInfo = GetType(Control).GetProperty("VisibleInternal", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
+            Return If(own Is Nothing, control.Visible, CBool(own.GetValue(control, Nothing)))
+        End Function
 
     End Class
 

@@ -70,4 +70,42 @@ Public Class LayoutTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub UpdateRecordStoresThePictureOfTheRecordOnScreen()
+        NewDatabase("formpicture.vdc", "Name:Text", "Photo:Picture")
+        AddRecords({"Bob", ""}, {"Carol", ""})
+        Dim sPicture As String = NewPath("bob.png")
+        Using image As New Bitmap(8, 8)
+            image.Save(sPicture, Imaging.ImageFormat.Png)
+        End Using
+        Run(Sub() Main.ToolStripButton4.PerformClick(),
+            Sub(dialog)
+                Dim layout As LayoutFrm = dialog
+                layout.LockButton.PerformClick()
+                For Each item As ToolStripItem In layout.EditStrip.DropDownItems.Cast(Of ToolStripItem).ToArray()
+                    item.PerformClick()
+                Next
+                layout.LockButton.PerformClick()
+                Raise(Element(layout, "Photo"), "OnDoubleClick", EventArgs.Empty)
+                layout.UpdateRecordBtn.PerformClick()
+                layout.nextBtn.PerformClick()
+                Element(layout, "Name").Text = "Caroline"
+                layout.UpdateRecordBtn.PerformClick()
+                layout.Close()
+            End Sub, Type(sPicture))
+        Dim sBobPicture As String = Main.Grid1.Items(0).SubItems(2).Text
+        Assert.NotEqual("", sBobPicture)
+        Assert.Equal("2|Caroline|", Rows()(1))
+
+        ' A Form View opened afresh keeps the shown record's picture on Update.
+        Run(Sub() Main.ToolStripButton4.PerformClick(),
+            Sub(dialog)
+                Dim layout As LayoutFrm = dialog
+                Element(layout, "Name").Text = "Robert"
+                layout.UpdateRecordBtn.PerformClick()
+                layout.Close()
+            End Sub)
+        Assert.Equal("1|Robert|" & sBobPicture, Rows()(0))
+    End Sub
+
 End Class

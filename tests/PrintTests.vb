@@ -1,13 +1,13 @@
 ''' <summary>
 ''' Printing on the stand-in PDF printer that stubs/printer.sh sets up: its pages land as PDF files
-''' under ~/PDF, read back with pdftotext.
+''' under ~/PDF, read back with pdftotext, or with OCR where a page is a picture.
 ''' </summary>
 Public Class PrintTests
 
     Private Shared ReadOnly PdfFolder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
 
-    ''' <summary>Runs steps that print, then gives the text of the PDF they made.</summary>
-    Private Shared Function PrintedText(ByVal steps As Action, ParamArray answers As Action(Of Form)()) As String
+    ''' <summary>Runs steps that print, then gives the PDF they made.</summary>
+    Private Shared Function PrintedPdf(ByVal steps As Action, ParamArray answers As Action(Of Form)()) As String
         IO.Directory.CreateDirectory(PdfFolder)
         Dim before As String() = IO.Directory.GetFiles(PdfFolder)
         Run(steps, answers)
@@ -19,8 +19,20 @@ Public Class PrintTests
         Loop
         Assert.NotNull(sPdf)
         Threading.Thread.Sleep(500)
-        Using pdftotext As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & sPdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Return pdftotext.StandardOutput.ReadToEnd()
+        Return sPdf
+    End Function
+
+    ''' <summary>Runs steps that print, then gives the text of the PDF they made.</summary>
+    Private Shared Function PrintedText(ByVal steps As Action, ParamArray answers As Action(Of Form)()) As String
+        Return Output("pdftotext", "-layout """ & PrintedPdf(steps, answers) & """ -")
+    End Function
+
+    ''' <summary>Runs a program to its end and gives what it printed.</summary>
+    Private Shared Function Output(ByVal sProgram As String, ByVal sArguments As String) As String
+        Using program As Process = Process.Start(New ProcessStartInfo(sProgram, sArguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim sOutput As String = program.StandardOutput.ReadToEnd()
+            program.WaitForExit()
+            Return sOutput
         End Using
     End Function
 
@@ -114,21 +126,37 @@ Public Class PrintTests
     End Sub
 
     <Fact>
-    Public Sub FormViewPrintsAndPreviewsItsCanvas()
+    Public Sub FormViewPrintsAndPreviewsItsFieldsWithTheRecordsValues()
         NewDatabase("formprint.vdc", "Name:Text")
         AddRecords({"Apple"})
-        Dim sText As String = PrintedText(Sub() Main.ToolStripButton4.PerformClick(),
+        Dim sPreview As String = NewPath("formpreview.png")
+        Dim sPdf As String = PrintedPdf(Sub() Main.ToolStripButton4.PerformClick(),
             Sub(dialog)
                 Dim layout As LayoutFrm = dialog
+                layout.LockButton.PerformClick()
+                layout.EditStrip.DropDownItems(0).PerformClick()
+                ' Clear of the rulers, which stay where they are when the preview moves the canvas left.
+                layout.DesignBox.Controls("Name").Left = 300
+                layout.LockButton.PerformClick()
                 layout.PrintToolStripButton.PerformClick()
                 layout.PrintPrevewToolStripMenuItem.PerformClick()
                 layout.Close()
             End Sub,
             Sub(dialog)
-                Assert.IsType(Of PrintPreviewDialog)(dialog)
+                ' The preview's page, laid out again through a controller that keeps it.
+                Dim document As PrintDocument = CType(dialog, PrintPreviewDialog).Document
+                Dim pages As New PreviewPrintController()
+                document.PrintController = pages
+                document.Print()
+                pages.GetPreviewPageInfo()(0).Image.Save(sPreview, Imaging.ImageFormat.Png)
                 dialog.Close()
             End Sub)
-        Assert.NotNull(sText)
+        ' The pages are pictures of the form, read back with OCR.
+        Output("pdftoppm", "-r 300 -png -singlefile """ & sPdf & """ """ & sPdf & """")
+        Assert.Contains("Apple", Output("tesseract", """" & sPdf & ".png"" -"))
+        Dim sPreviewText As String = Output("tesseract", """" & sPreview & """ -")
+        Assert.Contains("Apple", sPreviewText)
+        Assert.DoesNotContain("Update Record", sPreviewText)
     End Sub
 
 End Class
