@@ -6,6 +6,8 @@ Partial Public Class MainFrm
     Private Sub NewFile()
         SaveFileDialog1.Filter = Application.ProductName & " Files (*.vdc)|*.vdc"
         SaveFileDialog1.Title = "Create New File"
+        ' The dialog keeps the last name used, so a cancel is seen only once the name is cleared.
+        SaveFileDialog1.FileName = ""
         SaveFileDialog1.ShowDialog()
         If SaveFileDialog1.FileName = "" Then Exit Sub
         If File.Exists(SaveFileDialog1.FileName) Then Kill(SaveFileDialog1.FileName)

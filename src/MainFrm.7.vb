@@ -116,7 +116,11 @@ Partial Public Class MainFrm
             MyItem.UseItemStyleForSubItems = False
             MyItem.SubItems(Grid1.Columns(ColumnsCmb.Text).Index).BackColor = Color.CornflowerBlue
         Else
-            SearchListView.Items.Add(MyItem.Clone)
+            ' Mono's ListViewItem.Clone leaves the copy's sub-items owned by the original item, so
+            ' they are drawn at its row of the main grid; the copy is built from the texts instead.
+            Dim MyCopy As New ListViewItem(MyItem.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray())
+            HighlightRowValues(MyCopy)
+            SearchListView.Items.Add(MyCopy)
             UpdateTotals(SearchListView, MyItem.Clone, True)
         End If
     End Sub
@@ -162,7 +166,13 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub Grid1_ItemCheck(sender As Object, e As System.Windows.Forms.ItemCheckEventArgs) Handles Grid1.ItemCheck
-        If Grid1.Items(e.Index).Text = "Totals" Then e.NewValue = CheckState.Unchecked : Exit Sub
+        If Grid1.Items(e.Index).Text = "Totals" Then
+            e.NewValue = CheckState.Unchecked
+            ' Mono ignores NewValue and ticks the row all the same, so it is unticked again after.
+            Dim MyTotals As ListViewItem = Grid1.Items(e.Index)
+            BeginInvoke(Sub() MyTotals.Checked = False)
+            Exit Sub
+        End If
         Grid1.Items(e.Index).UseItemStyleForSubItems = Not Grid1.Items(e.Index).Checked
         If Not bLoadingFile Then
             UpdateTotals(Grid1, Grid1.Items(e.Index), Grid1.Items(e.Index).Checked)

@@ -128,6 +128,16 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub NewCancelledInItsSaveDialogLeavesTheOpenDatabaseAndItsFile()
+        Dim sFile As String = NewDatabase("cancelled new.vdc", "Name:Text")
+        AddRecords({"Apple"})
+        Run(Sub() Main.SaveToolStripButton.PerformClick())
+        Run(Sub() Main.NewToolStripMenuItem.PerformClick(), Reply(DialogResult.Cancel))
+        Assert.True(IO.File.Exists(sFile))
+        Assert.Equal({"1|Apple", "Totals|"}, Rows())
+    End Sub
+
+    <Fact>
     Public Sub ExitAsksToSaveAndStoresTheFileForTheNextStart()
         Dim sFile As String = NewDatabase("exit.vdc", "Name:Text")
         AddRecords({"Apple"})

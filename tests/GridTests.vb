@@ -73,6 +73,17 @@ Public Class GridTests
     End Sub
 
     <Fact>
+    Public Sub TheTotalsRowIsNeverTickedAndStaysTheTotalsRowInTheFile()
+        Dim sFile As String = NewDatabase("totals tick.vdc", "Name:Text", "Qty:Number")
+        AddRecords({"Apple", "2"})
+        Run(Sub() Main.Grid1.Items("Totals").Checked = True)
+        Run(Sub() Main.SaveToolStripButton.PerformClick())
+        Assert.False(Main.Grid1.Items("Totals").Checked)
+        Run(Sub() Main.OpenToolStripButton.PerformClick(), Type(sFile))
+        Assert.Equal({"1|Apple|2", "Totals||2"}, Rows())
+    End Sub
+
+    <Fact>
     Public Sub DeleteTakesTheSelectedRowsOutOfTheGridAndTheTotals()
         NewDatabase("delete.vdc", "Name:Text", "Qty:Number")
         AddRecords({"Apple", "2"}, {"Pear", "5"}, {"Fig", "7"}, {"Plum", "1"})

@@ -32,6 +32,8 @@ Public Class SearchTests
         Assert.Equal(iTabs + 1, Main.TabControl1.TabPages.Count)
         Assert.Same(Main.TabControl1.SelectedTab, Main.SearchListView.Parent)
         Assert.Equal({"Banana"}, Found())
+        ' Banana is the second row of the main grid and the first of the tab, where its cells are drawn.
+        Assert.Equal(Main.SearchListView.Items(0).Bounds.Top, Main.SearchListView.Items(0).SubItems(1).Bounds.Top)
         Assert.Equal("10", Main.SearchListView.Items("Totals").SubItems(2).Text)
         Assert.Equal({"Where Your Entry Is Found | Name | an", "Where Your Entry Is Found | Name | an"},
                      Main.FavoriteSearchesToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Skip(2).Select(Function(item) item.Text))
