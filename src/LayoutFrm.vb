@@ -568,7 +568,8 @@ Public Class LayoutFrm
     Private Sub AddLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddLabel.Click
         Dim MyLabel As New Label
         AddHandler MyLabel.DoubleClick, New EventHandler(AddressOf Label_MouseDoubleClick)
-        MyLabel.Height = 12
+        ' One line of its font high: Mono draws no text in a label lower than that.
+        MyLabel.Height = MyLabel.PreferredHeight
         MyLabel.Text = "Double click to set caption"
         ' Captions the label with the selected text box's name, which is its column header.
         If CurrentObject.GetType.ToString.Contains("Text") Then MyLabel.Text = CurrentObject.Name

@@ -315,6 +315,8 @@ Partial Public Class MainFrm
         ' reach the document.
         PreviewDocument.PrinterSettings = PrintDialog1.PrinterSettings
         PrintDialog1.ShowDialog()
+        ' Mono's preview leaves its own controller on the document, where .NET puts the old one back.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then PreviewDocument.PrintController = New Drawing.Printing.StandardPrintController
         PreviewDocument.Print()
     End Sub
 

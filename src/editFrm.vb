@@ -25,8 +25,9 @@ Public Class editFrm
         For Each col As ColumnHeader In MainFrm.Grid1.Columns
             If col.Tag = "Index" Then Continue For
             Dim lbl As New Label
-            lbl.Size = New Size(300, 12)
             lbl.Font = New Font(lbl.Font, FontStyle.Bold)
+            ' One line of its font high: Mono draws no text in a label lower than that.
+            lbl.Size = New Size(300, lbl.PreferredHeight)
             lbl.Text = col.Text
             FlowLayoutPanel1.Controls.Add(lbl)
             ' Options read as name|KIND|values. "Status|LIST|Open|Closed" gives the choices Open

@@ -131,6 +131,7 @@ Public Class DialogTests
             Sub(dialog)
                 Dim edit As editFrm = dialog
                 Dim box As Func(Of String, Control) = Function(sName) edit.FlowLayoutPanel1.Controls(sName)
+                Assert.True(DrawsText(edit.FlowLayoutPanel1.Controls.OfType(Of Label).First()))
                 edit.lastBtn.PerformClick()
                 Assert.Equal("Fig", box("Name").Text)
                 edit.backBtn.PerformClick()

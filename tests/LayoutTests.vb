@@ -24,6 +24,7 @@ Public Class LayoutTests
                 Assert.IsType(Of ComboBox)(Element(layout, "Kind"))
                 Assert.Equal({"Fruit", "Nut"}, CType(Element(layout, "Kind"), ComboBox).Items.Cast(Of String))
                 layout.AddLabel.PerformClick()
+                Assert.True(DrawsText(layout.DesignBox.Controls.OfType(Of Label).Single()))
                 layout.LineBtn.PerformClick()
                 layout.BoxBtn.PerformClick()
                 layout.AddGraphic.PerformClick()

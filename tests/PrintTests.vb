@@ -84,38 +84,41 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Public Sub PrintAfterAPreviewStillReachesThePrinter()
+        NewDatabase("print after preview.vdc", "Name:Text")
+        AddRecords({"Apple"})
+        SetPrintOptions("", False, 10, "Name")
+        Run(Sub() Main.ToolStripButton3.PerformClick(), Sub(dialog) dialog.Close())
+        Assert.Contains("Apple", PrintedText(Sub() Main.PrintToolStripMenuItem.PerformClick(), Reply(DialogResult.OK)))
+    End Sub
+
+    <Fact>
     Public Sub PagesFollowOnAndSelectedOrInactiveRowsAreLeftOut()
         NewDatabase("pages.vdc", "Name:Text")
         AddRecords(Enumerable.Range(1, 24).Select(Function(i) New String() {"Row" & i}).ToArray())
         SetPrintOptions("", True, 72, "Name")
-        Dim pages As Func(Of Integer) = Function() CType(Main.PreviewDocument.PrintController, PreviewPrintController).GetPreviewPageInfo().Length
-        Try
-            Run(Sub() Main.PreviewDocument.PrintController = New PreviewPrintController())
-            Run(Sub() Main.PrintToolStripButton.PerformClick(), Reply(DialogResult.OK))
-            Dim iAll As Integer = pages()
-            Assert.True(iAll > 2, iAll & " pages")
-            Assert.Equal(iAll + 1, Main.iPages)
-            Assert.Equal(Main.Grid1.Items.Count, Main.iRecord)
+        ' The number of pages that reached the printer.
+        Dim pages As Func(Of Action, Integer) = Function(steps) CInt(Text.RegularExpressions.Regex.Match(Output("pdfinfo", """" & PrintedPdf(steps, Reply(DialogResult.OK)) & """"), "Pages:\s+(\d+)").Groups(1).Value)
+        Dim iAll As Integer = pages(Sub() Main.PrintToolStripButton.PerformClick())
+        Assert.True(iAll > 2, iAll & " pages")
+        Assert.Equal(iAll + 1, Main.iPages)
+        Assert.Equal(Main.Grid1.Items.Count, Main.iRecord)
 
-            Run(Sub()
-                    Main.Grid1.Items(3).Selected = True
-                    Main.Grid1.Items(20).Selected = True
-                    Main.SelectedEntriesToolStripMenuItem.PerformClick()
-                End Sub, Reply(DialogResult.OK))
-            Assert.Equal(1, pages())
-            Assert.False(Main.bSelected)
+        Assert.Equal(1, pages(Sub()
+                                  Main.Grid1.Items(3).Selected = True
+                                  Main.Grid1.Items(20).Selected = True
+                                  Main.SelectedEntriesToolStripMenuItem.PerformClick()
+                              End Sub))
+        Assert.False(Main.bSelected)
 
-            SetPrintOptions("", False, 72, "Name")
-            Run(Sub()
-                    For i As Integer = 0 To 15
-                        Main.Grid1.Items(i).Checked = True
-                    Next
-                    Main.PrintToolStripMenuItem.PerformClick()
-                End Sub, Reply(DialogResult.OK))
-            Assert.True(pages() < iAll, pages() & " of " & iAll & " pages")
-        Finally
-            Run(Sub() Main.PreviewDocument.PrintController = New StandardPrintController())
-        End Try
+        SetPrintOptions("", False, 72, "Name")
+        Dim iActive As Integer = pages(Sub()
+                                           For i As Integer = 0 To 15
+                                               Main.Grid1.Items(i).Checked = True
+                                           Next
+                                           Main.PrintToolStripMenuItem.PerformClick()
+                                       End Sub)
+        Assert.True(iActive < iAll, iActive & " of " & iAll & " pages")
     End Sub
 
     <Fact>

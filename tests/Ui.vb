@@ -92,6 +92,14 @@ Public Module Ui
         target.GetType().GetMethod(onEvent, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
 
+    ''' <summary>Whether a control paints something dark, such as its text, on its background.</summary>
+    Public Function DrawsText(ByVal target As Control) As Boolean
+        Using picture As New Bitmap(target.Width, target.Height)
+            target.DrawToBitmap(picture, New Rectangle(Point.Empty, target.Size))
+            Return Enumerable.Range(0, picture.Width * picture.Height).Any(Function(i) picture.GetPixel(i Mod picture.Width, i \ picture.Width).GetBrightness() < 0.5)
+        End Using
+    End Function
+
     ''' <summary>Answers a message box, or closes any dialog, with the given result.</summary>
     Public Function Reply(ByVal result As DialogResult) As Action(Of Form)
         Return Sub(dialog) dialog.DialogResult = result
