@@ -258,7 +258,9 @@ Partial Public Class MainFrm
         ' Any error jumps to the handler, which falls through to the same Close, so the package is
         ' closed on both paths.
         On Error GoTo ErrHandler
-        Dim package As Packaging.Package = Packaging.Package.Open(sFile, FileMode.OpenOrCreate, FileAccess.ReadWrite)
+        ' Opened for reading only: Mono writes a package opened for writing back as an empty zip
+        ' when it is closed, even where the file was not a package.
+        Dim package As Packaging.Package = Packaging.Package.Open(sFile, FileMode.Open, FileAccess.Read)
         Dim sFileName As String
         Dim partXML As Packaging.PackagePart = Nothing
 

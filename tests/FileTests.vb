@@ -75,6 +75,17 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub OpenOfAFileThatIsNotADatabaseSaysSoAndLeavesTheFileAsItWas()
+        Dim sFile As String = NewPath("not a database.vdc")
+        IO.File.WriteAllText(sFile, "Name;Price" & vbCrLf & "Apple;250" & vbCrLf)
+        Dim bytes As Byte() = IO.File.ReadAllBytes(sFile)
+        Dim window As MainFrm = Main
+        Run(Sub() Main.OpenToolStripButton.PerformClick(), Type(sFile), Reply(DialogResult.OK))
+        Assert.True(window.IsDisposed)
+        Assert.Equal(bytes, IO.File.ReadAllBytes(sFile))
+    End Sub
+
+    <Fact>
     Public Sub ImportCsvMakesANewDatabaseWithTheHeaderAndTypesItAsksFor()
         Dim sCsv As String = NewPath("fruit.csv")
         IO.File.WriteAllText(sCsv, "Name;Price;Qty" & vbCrLf & "Apple;250;3" & vbCrLf & "Pear;1.5;4" & vbCrLf)
