@@ -76,6 +76,8 @@ Public Class FileTests
 
     <Fact>
     Public Sub OpenOfAFileThatIsNotADatabaseSaysSoAndLeavesTheFileAsItWas()
+        ' A database with nothing to save, so the program ends without asking.
+        NewDatabase("before the wrong file.vdc", "Name:Text")
         Dim sFile As String = NewPath("not a database.vdc")
         IO.File.WriteAllText(sFile, "Name;Price" & vbCrLf & "Apple;250" & vbCrLf)
         Dim bytes As Byte() = IO.File.ReadAllBytes(sFile)
