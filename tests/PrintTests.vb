@@ -155,8 +155,9 @@ Public Class PrintTests
                 dialog.Close()
             End Sub)
         ' The pages are pictures of the form, read back with OCR.
-        Output("pdftoppm", "-r 300 -png -singlefile """ & sPdf & """ """ & sPdf & """")
-        Assert.Contains("Apple", Output("tesseract", """" & sPdf & ".png"" -"))
+        Dim sPage As String = NewPath("formprint")
+        Output("pdftoppm", "-r 300 -png -singlefile """ & sPdf & """ """ & sPage & """")
+        Assert.Contains("Apple", Output("tesseract", """" & sPage & ".png"" -"))
         Dim sPreviewText As String = Output("tesseract", """" & sPreview & """ -")
         Assert.Contains("Apple", sPreviewText)
         Assert.DoesNotContain("Update Record", sPreviewText)
