@@ -5,7 +5,9 @@
 Public Module Db
     Private ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "vdc-tests-" & Guid.NewGuid().ToString("N"))
 
-    ''' <summary>A path in this run's own folder, for a file that does not exist yet.</summary>
+    ''' <summary>A path in this run's own folder, for a file that does not exist yet. The folder holds no
+    ''' .png, .jpg, .gif or .tif file: Mono's file dialogs make thumbnails of those on a thread that
+    ''' can deadlock with the dialog's closing.</summary>
     Public Function NewPath(ByVal name As String) As String
         IO.Directory.CreateDirectory(Folder)
         Return IO.Path.Combine(Folder, name)

@@ -9,9 +9,9 @@ Public Class LayoutTests
         Dim sFile As String = NewDatabase("layout.vdc", "Name:Text", "Qty:Number", "Kind:Text", "Photo:Picture")
         Run(Sub() Main.EntryOptions.Add("Kind", "Kind|LIST|Fruit|Nut"))
         AddRecords({"Apple", "2", "Fruit", ""})
-        Dim sPicture As String = NewPath("photo.png")
+        Dim sPicture As String = NewPath("photo.bmp")
         Using image As New Bitmap(8, 8)
-            image.Save(sPicture, Imaging.ImageFormat.Png)
+            image.Save(sPicture, Imaging.ImageFormat.Bmp)
         End Using
 
         Run(Sub() Main.ToolStripButton4.PerformClick(),
@@ -75,9 +75,9 @@ Public Class LayoutTests
     Public Sub UpdateRecordStoresThePictureOfTheRecordOnScreen()
         NewDatabase("formpicture.vdc", "Name:Text", "Photo:Picture")
         AddRecords({"Bob", ""}, {"Carol", ""})
-        Dim sPicture As String = NewPath("bob.png")
+        Dim sPicture As String = NewPath("bob.bmp")
         Using image As New Bitmap(8, 8)
-            image.Save(sPicture, Imaging.ImageFormat.Png)
+            image.Save(sPicture, Imaging.ImageFormat.Bmp)
         End Using
         Run(Sub() Main.ToolStripButton4.PerformClick(),
             Sub(dialog)

@@ -132,7 +132,7 @@ Public Class PrintTests
     Public Sub FormViewPrintsAndPreviewsItsFieldsWithTheRecordsValues()
         NewDatabase("formprint.vdc", "Name:Text")
         AddRecords({"Apple"})
-        Dim sPreview As String = NewPath("formpreview.png")
+        Dim sPreview As String = NewPath("formpreview.bmp")
         Dim sPdf As String = PrintedPdf(Sub() Main.ToolStripButton4.PerformClick(),
             Sub(dialog)
                 Dim layout As LayoutFrm = dialog
@@ -151,13 +151,13 @@ Public Class PrintTests
                 Dim pages As New PreviewPrintController()
                 document.PrintController = pages
                 document.Print()
-                pages.GetPreviewPageInfo()(0).Image.Save(sPreview, Imaging.ImageFormat.Png)
+                pages.GetPreviewPageInfo()(0).Image.Save(sPreview, Imaging.ImageFormat.Bmp)
                 dialog.Close()
             End Sub)
         ' The pages are pictures of the form, read back with OCR.
         Dim sPage As String = NewPath("formprint")
-        Output("pdftoppm", "-r 300 -png -singlefile """ & sPdf & """ """ & sPage & """")
-        Assert.Contains("Apple", Output("tesseract", """" & sPage & ".png"" -"))
+        Output("pdftoppm", "-r 300 -singlefile """ & sPdf & """ """ & sPage & """")
+        Assert.Contains("Apple", Output("tesseract", """" & sPage & ".ppm"" -"))
         Dim sPreviewText As String = Output("tesseract", """" & sPreview & """ -")
         Assert.Contains("Apple", sPreviewText)
         Assert.DoesNotContain("Update Record", sPreviewText)
