@@ -282,6 +282,8 @@ Public Class LayoutFrm
     End Sub
 
     Private Sub ClipArt_MouseDBLClick(ByVal PicBox As PictureBox, ByVal e As EventArgs)
+        ' The dialog keeps the last name picked, so a cancel is seen only once the name is cleared.
+        OFD.FileName = ""
         OFD.ShowDialog()
         If OFD.FileName = "" Then Exit Sub
         PicBox.Load(OFD.FileName)

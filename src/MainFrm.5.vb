@@ -30,6 +30,8 @@ Partial Public Class MainFrm
         End If
 
         MsgBox("Now you will be asked to enter the name of the file you want to save your imported file as and to select it's location.", MsgBoxStyle.Information, Nothing)
+        ' The dialog keeps the last name used, so a cancel is seen only once the name is cleared.
+        SaveFileDialog1.FileName = ""
         SaveFileDialog1.ShowDialog()
         ' An existing file at the chosen path is deleted before the import is written there.
         If System.IO.File.Exists(SaveFileDialog1.FileName) Then

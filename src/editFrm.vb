@@ -69,10 +69,9 @@ Public Class editFrm
         If MainFrm.Grid1.Items.Count > 1 And MyIndex >= 0 And MyIndex <= MainFrm.Grid1.Items.Count - 1 Then
             If MainFrm.Grid1.Items(MyIndex).Text = "Totals" Or MainFrm.Grid1.Items(MyIndex).Checked = True Then Exit Sub
             For Each ctrl As Control In FlowLayoutPanel1.Controls
-                ' Type names are matched by text, so this fills TextBoxes only. ComboBox and Label
-                ' type names lack "Text", so list boxes keep their value when moving between
-                ' records.
-                If ctrl.GetType.ToString.Contains("Text") Then
+                ' Type names are matched by text, as EditRecord reads them: TextBoxes and the
+                ' ComboBoxes of List columns are filled. Labels are left as they are.
+                If ctrl.GetType.ToString.Contains("Text") Or ctrl.GetType.ToString.Contains("ComboBox") Then
                     ctrl.Text = MainFrm.Grid1.Items(MyIndex).SubItems.Item(MainFrm.Grid1.Columns.Item(ctrl.Tag).Index).Text
                 End If
             Next
@@ -181,7 +180,7 @@ Public Class editFrm
     Private Sub TextBox_TextChange(ByVal sender As TextBox, ByVal e As EventArgs)
         If MainFrm.Grid1.Columns.Item(sender.Tag).Tag = "Date" Then MainFrm.DateFormatter(sender)
     End Sub
-    Private Sub TextBox_LostFocus(ByVal sender As TextBox, ByVal e As EventArgs)
+    Private Sub TextBox_LostFocus(ByVal sender As Control, ByVal e As EventArgs)
         MainFrm.FormatMoney(sender)
     End Sub
     Private Sub TextBox_GotFocus(ByVal sender As TextBox, ByVal e As EventArgs)

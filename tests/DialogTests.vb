@@ -123,6 +123,24 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub EditDataUpdateKeepsTheListValueOfTheRecordMovedTo()
+        NewDatabase("editlist.vdc", "Name:Text", "Status:Text")
+        SetEntryOption("Status", "LIST", "Open" & vbCrLf & "Closed" & vbCrLf & "Pending")
+        AddRecords({"Apple", "Closed"}, {"Durian", "Open"})
+        Run(Sub() Main.EditRecordBtn.PerformClick(),
+            Sub(dialog)
+                Dim edit As editFrm = dialog
+                edit.homeBtn.PerformClick()
+                edit.nextBtn.PerformClick()
+                Assert.Equal("Open", edit.FlowLayoutPanel1.Controls("Status").Text)
+                edit.FlowLayoutPanel1.Controls("Name").Text = "Durians"
+                edit.updateBtn.PerformClick()
+                edit.Close()
+            End Sub)
+        Assert.Equal("2|Durians|Open", Rows()(1))
+    End Sub
+
+    <Fact>
     Public Sub EditDataAddsUpdatesAndDeletesRecordsAndMovesBetweenThem()
         Dim sFile As String = NewDatabase("edit.vdc", "Name:Text", "Qty:Number", "Price:Money", "Total:Money")
         Run(Sub() Main.ColumnFormulas.Add("Total", " Price * Qty "))

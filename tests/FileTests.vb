@@ -114,6 +114,18 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub ImportCancelledInItsSaveDialogDeletesNoFile()
+        NewDatabase("before import.vdc", "Name:Text")
+        Dim sFile As String = NewPath("saved before import.vdc")
+        Run(Sub() Main.SaveAsToolStripMenuItem.PerformClick(), Type(sFile))
+        Dim sCsv As String = NewPath("import.csv")
+        IO.File.WriteAllText(sCsv, "Name" & vbCrLf & "Apple" & vbCrLf)
+        Run(Sub() Main.ImportToolStripMenuItem.PerformClick(),
+            Type(sCsv), Reply(DialogResult.OK), Reply(DialogResult.Cancel), Reply(DialogResult.Cancel))
+        Assert.True(IO.File.Exists(sFile))
+    End Sub
+
+    <Fact>
     Public Sub SaveAsWritesTheDatabaseUnderANewName()
         NewDatabase("first.vdc", "Name:Text")
         AddRecords({"Apple"})

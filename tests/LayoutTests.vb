@@ -109,4 +109,29 @@ Public Class LayoutTests
         Assert.Equal("1|Robert|" & sBobPicture, Rows()(0))
     End Sub
 
+    <Fact>
+    Public Sub ACancelledPictureDialogLeavesTheRecordsPictureAsItWas()
+        NewDatabase("cancelpicture.vdc", "Name:Text", "Photo:Picture")
+        AddRecords({"Alice", ""}, {"Bob", ""})
+        Dim sPicture As String = NewPath("alice.bmp")
+        Using image As New Bitmap(8, 8)
+            image.Save(sPicture, Imaging.ImageFormat.Bmp)
+        End Using
+        Run(Sub() Main.ToolStripButton4.PerformClick(),
+            Sub(dialog)
+                Dim layout As LayoutFrm = dialog
+                layout.LockButton.PerformClick()
+                For Each item As ToolStripItem In layout.EditStrip.DropDownItems.Cast(Of ToolStripItem).ToArray()
+                    item.PerformClick()
+                Next
+                layout.LockButton.PerformClick()
+                Raise(Element(layout, "Photo"), "OnDoubleClick", EventArgs.Empty)
+                layout.nextBtn.PerformClick()
+                Raise(Element(layout, "Photo"), "OnDoubleClick", EventArgs.Empty)
+                layout.UpdateRecordBtn.PerformClick()
+                layout.Close()
+            End Sub, Type(sPicture), Reply(DialogResult.Cancel))
+        Assert.Equal("2|Bob|", Rows()(1))
+    End Sub
+
 End Class

@@ -50,6 +50,8 @@ Public Module Ui
                                       Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not answered.Contains(f))
                                       If dialog Is Nothing Then Exit Sub
                                       answered.Add(dialog)
+                                      ' A file dialog shows the same form again, maybe before a tick sees it hidden.
+                                      AddHandler dialog.VisibleChanged, Sub() If Not dialog.Visible Then answered.Remove(dialog)
                                       If pending.Count = 0 Then
                                           If failure Is Nothing Then failure = New Exception("Unexpected dialog: " & dialog.Text & " " & String.Join(" ", dialog.Controls.Cast(Of Control).Select(Function(c) c.Text)))
                                           dialog.DialogResult = DialogResult.Cancel
