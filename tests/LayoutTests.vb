@@ -90,10 +90,12 @@ Public Class LayoutTests
                 Raise(Element(layout, "Photo"), "OnDoubleClick", EventArgs.Empty)
                 layout.UpdateRecordBtn.PerformClick()
                 layout.nextBtn.PerformClick()
+                ' A cancelled picture dialog attaches nothing.
+                Raise(Element(layout, "Photo"), "OnDoubleClick", EventArgs.Empty)
                 Element(layout, "Name").Text = "Caroline"
                 layout.UpdateRecordBtn.PerformClick()
                 layout.Close()
-            End Sub, Type(sPicture))
+            End Sub, Type(sPicture), Reply(DialogResult.Cancel))
         Dim sBobPicture As String = Main.Grid1.Items(0).SubItems(2).Text
         Assert.NotEqual("", sBobPicture)
         Assert.Equal("2|Caroline|", Rows()(1))
@@ -107,31 +109,6 @@ Public Class LayoutTests
                 layout.Close()
             End Sub)
         Assert.Equal("1|Robert|" & sBobPicture, Rows()(0))
-    End Sub
-
-    <Fact>
-    Public Sub ACancelledPictureDialogLeavesTheRecordsPictureAsItWas()
-        NewDatabase("cancelpicture.vdc", "Name:Text", "Photo:Picture")
-        AddRecords({"Alice", ""}, {"Bob", ""})
-        Dim sPicture As String = NewPath("alice.bmp")
-        Using image As New Bitmap(8, 8)
-            image.Save(sPicture, Imaging.ImageFormat.Bmp)
-        End Using
-        Run(Sub() Main.ToolStripButton4.PerformClick(),
-            Sub(dialog)
-                Dim layout As LayoutFrm = dialog
-                layout.LockButton.PerformClick()
-                For Each item As ToolStripItem In layout.EditStrip.DropDownItems.Cast(Of ToolStripItem).ToArray()
-                    item.PerformClick()
-                Next
-                layout.LockButton.PerformClick()
-                Raise(Element(layout, "Photo"), "OnDoubleClick", EventArgs.Empty)
-                layout.nextBtn.PerformClick()
-                Raise(Element(layout, "Photo"), "OnDoubleClick", EventArgs.Empty)
-                layout.UpdateRecordBtn.PerformClick()
-                layout.Close()
-            End Sub, Type(sPicture), Reply(DialogResult.Cancel))
-        Assert.Equal("2|Bob|", Rows()(1))
     End Sub
 
 End Class
