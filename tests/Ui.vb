@@ -46,11 +46,10 @@ Public Module Ui
                               Dim timer As New Timer With {.Interval = 100}
                               AddHandler timer.Tick,
                                   Sub()
-                                      answered.RemoveWhere(Function(f) Not f.Visible)
                                       Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not answered.Contains(f))
                                       If dialog Is Nothing Then Exit Sub
                                       answered.Add(dialog)
-                                      ' A file dialog shows the same form again, maybe before a tick sees it hidden.
+                                      ' Forgotten once hidden: a file dialog shows the same form again, maybe between two ticks.
                                       AddHandler dialog.VisibleChanged, Sub() If Not dialog.Visible Then answered.Remove(dialog)
                                       If pending.Count = 0 Then
                                           If failure Is Nothing Then failure = New Exception("Unexpected dialog: " & dialog.Text & " " & String.Join(" ", dialog.Controls.Cast(Of Control).Select(Function(c) c.Text)))
