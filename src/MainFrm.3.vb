@@ -189,6 +189,7 @@ Partial Public Class MainFrm
         g = Grid1.CreateGraphics
         'Shows column width as you resize
         ToolTip1.SetToolTip(sender, Math.Round(e.NewWidth / g.DpiX, 2) & " inches.")
+        g.Dispose()
 
     End Sub
 
@@ -314,7 +315,12 @@ Partial Public Class MainFrm
         ' The document shares the dialog's PrinterSettings object, so choices made in the dialog
         ' reach the document.
         PreviewDocument.PrinterSettings = PrintDialog1.PrinterSettings
-        PrintDialog1.ShowDialog()
+        ' A cancel prints nothing; after a cancelled Print Selected Entries, the next print has all
+        ' rows again.
+        If PrintDialog1.ShowDialog() <> DialogResult.OK Then
+            bSelected = False
+            Exit Sub
+        End If
         ' Mono's preview leaves its own controller on the document, where .NET puts the old one back.
         If Type.GetType("Mono.Runtime") IsNot Nothing Then PreviewDocument.PrintController = New Drawing.Printing.StandardPrintController
         PreviewDocument.Print()
@@ -365,9 +371,9 @@ Partial Public Class MainFrm
                     If Column.Tag = "Money" Then
                         MyGrid.Items("Totals").SubItems(Column.Index).Text = FormatCurrency(iVal, 2)
                     Else
-                        ' Non-money totals are shown with no decimals, so the rounded text is what
-                        ' the next update adds to, e.g. 1,200 plus 35.4 shows "1,235".
-                        MyGrid.Items("Totals").SubItems(Column.Index).Text = FormatNumber(iVal, 0)
+                        ' Non-money totals keep their decimals, as the text is what the next update
+                        ' adds to, e.g. 1,200 plus 35.4 shows "1,235.4".
+                        MyGrid.Items("Totals").SubItems(Column.Index).Text = Format(iVal, "#,##0.##########")
                     End If
                 End If
             End If

@@ -207,6 +207,8 @@ ErrorHandler:
             MyRow.BackColor = Color.White
             Continue For
 OwnErrorHandler:
+            ' Clears the error being handled, so that the next formula's error is trapped too.
+            On Error GoTo -1
             On Error GoTo 0
             MyRow.UseItemStyleForSubItems = True
             MyRow.BackColor = Color.Red

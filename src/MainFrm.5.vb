@@ -30,9 +30,11 @@ Partial Public Class MainFrm
         End If
 
         MsgBox("Now you will be asked to enter the name of the file you want to save your imported file as and to select it's location.", MsgBoxStyle.Information, Nothing)
-        ' The dialog keeps the last name used, so a cancel is seen only once the name is cleared.
+        ' The dialog keeps the last name used, so the name is cleared first. A cancel stops the import.
         SaveFileDialog1.FileName = ""
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
+            Return
+        End If
         ' An existing file at the chosen path is deleted before the import is written there.
         If System.IO.File.Exists(SaveFileDialog1.FileName) Then
             Kill(SaveFileDialog1.FileName)
@@ -257,8 +259,8 @@ Partial Public Class MainFrm
 
     Public Sub ExtractArchive(ByVal sExtractFile As String)
 
-        ' Any error jumps to the handler, which falls through to the same Close, so the package is
-        ' closed on both paths.
+        ' Any error jumps to the handler, which falls through to the same Close, so an opened package
+        ' is closed on both paths.
         On Error GoTo ErrHandler
         ' Opened for reading only: Mono writes a package opened for writing back as an empty zip
         ' when it is closed, even where the file was not a package.
@@ -278,19 +280,27 @@ Partial Public Class MainFrm
         RemoteStream = partXML.GetStream()
 
         Dim bytes As Byte() = New Byte(RemoteStream.Length - 1) {}
-        RemoteStream.Read(bytes, 0, bytes.Length)
+        Dim iRead, iCount As Integer
+        ' A read may give fewer bytes than asked for, so it goes on until the part is all read.
+        Do
+            iCount = RemoteStream.Read(bytes, iRead, bytes.Length - iRead)
+            iRead += iCount
+        Loop While iCount > 0 And iRead < bytes.Length
 
         sFileName = sFileName.Replace("_", " ")
         ' Writes to the application folder and overwrites any file with the same name.
         File.WriteAllBytes(Application.StartupPath & "\" & sFileName, bytes)
 ErrHandler:
-        package.Close()
+        ' A package that could not be opened is Nothing and has nothing to close.
+        If package IsNot Nothing Then package.Close()
 
     End Sub
 
     Public Function AddFileToZip(ByVal filePath As String, Optional ByVal uri As String = "") As ArchiveFile
         'Open the zip archive
         Dim archiveFile As New ArchiveFile(filePath)
+        ' Read before the package is opened, so a missing or locked file leaves no package open.
+        Dim bytes As Byte() = File.ReadAllBytes(filePath)
         Dim package As Packaging.Package = Packaging.Package.Open(sFile, FileMode.OpenOrCreate, FileAccess.ReadWrite)
 
 
@@ -310,8 +320,6 @@ ErrHandler:
         package.DeletePart(partUriXml)
         Dim part As Packaging.PackagePart = Nothing
         part = package.CreatePart(partUriXml, contentType, Packaging.CompressionOption.Normal)
-
-        Dim bytes As Byte() = File.ReadAllBytes(filePath)
 
         ' This sets the Modified property of the whole package, not of this one part.
         part.Package.PackageProperties.Modified = archiveFile.Modified

@@ -32,7 +32,7 @@ Partial Public Class MainFrm : Inherits Form
         bottomMargin = e.MarginBounds.Bottom : topMargin = e.MarginBounds.Top
         sLine = "" : PrintGrid = Grid1
 
-        bFiltered = TabControl1.TabPages(TabControl1.SelectedIndex).Controls.Contains(SearchListView)   'Check if the main grid1 or the filtered grid is being printed
+        bFiltered = TabControl1.TabPages(TabControl1.SelectedIndex).Controls.ContainsKey("SearchList")   'Check if the main grid1 or the filtered grid is being printed
         If bFiltered Then PrintGrid = TabControl1.TabPages(TabControl1.SelectedIndex).Controls("SearchList")
 
         font = New Font("Courier New", FontSize, FontStyle.Bold)    'Column headers and title font
@@ -54,6 +54,7 @@ Partial Public Class MainFrm : Inherits Form
         e.Graphics.DrawString(iPages, font, Brushes.Black, cx, ColHdrTop, New StringFormat)   'Draw page number (black)
         gfx = PrintGrid.CreateGraphics() : IconSize = gfx.DpiX  'Get image to mimic screen 
         colNumC = e.Graphics.DpiX / IconSize
+        gfx.Dispose()
 
         ' Display position 0 is skipped. The inner loop finds the column shown at each position,
         ' so the printout follows the on-screen column order, not the order the columns were
@@ -147,13 +148,14 @@ Partial Public Class MainFrm : Inherits Form
                     If ListItem.Text <> "Totals" Then
                         e.Graphics.DrawLine(pen, Point, Point1)
                     End If
+                    pen.Dispose()
                 End If
 
                 iLine = iLine + 1
 
             End If
 
-            If iRecord <= PrintGrid.Items.Count Then
+            If iRecord < PrintGrid.Items.Count Then
                 e.HasMorePages = True
             Else : e.HasMorePages = False : bSelected = False
             End If
@@ -161,6 +163,8 @@ Partial Public Class MainFrm : Inherits Form
         End While
         ' The page number carries over to the next PrintPage call.
         iPages += 1             ' Increment page number
+        font.Dispose()
+        font10.Dispose()
     End Sub
 #End Region
 
@@ -284,9 +288,9 @@ Partial Public Class MainFrm : Inherits Form
             ' removed.
             If TabControl1.SelectedIndex <> 0 Then TabControl1.TabPages.Remove(TabControl1.SelectedTab)
         Else
-            ' A search tab is recognised by holding SearchListView, which is then pointed at this
-            ' tab's "SearchList".
-            If TabControl1.TabPages(TabControl1.SelectedIndex).Controls.Contains(SearchListView) Then
+            ' A search tab is recognised by holding a "SearchList", which SearchListView is then
+            ' pointed at.
+            If TabControl1.TabPages(TabControl1.SelectedIndex).Controls.ContainsKey("SearchList") Then
                 SearchListView = TabControl1.TabPages(TabControl1.SelectedIndex).Controls("SearchList")
                 RecordCountPanel.Text = CStr(SearchListView.Items.Count - 1) & " records."
             Else

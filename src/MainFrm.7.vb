@@ -34,6 +34,8 @@ Partial Public Class MainFrm
             End Select
         End If
 
+        ' A cell that is not a date or number is no match: each conversion is guarded, because an
+        ' error in an If's condition resumes inside its Then.
         On Error Resume Next 'ERROR_CORRECT_DATE
         Select Case SearchTypeCombo.SelectedIndex
             Case 0   'Contains
@@ -52,10 +54,10 @@ Partial Public Class MainFrm
                     If MyItem.Text <> "Totals" And Not MyItem.Checked Then
                         Field = MyItem.SubItems(Grid1.Columns(ColumnsCmb.Text).Index).Text.ToUpper
                         If bIsDate Then
-                            If CDate(Field) = CDate(SearchBox.Text.ToUpper) Then ShowResult(bHighlight, MyItem) 'MATCHED
+                            If IsDate(Field) AndAlso CDate(Field) = CDate(SearchBox.Text.ToUpper) Then ShowResult(bHighlight, MyItem) 'MATCHED
                         End If
                         If bIsNumber Then
-                            If CDbl(Field) = CDbl(Mark1) Then ShowResult(bHighlight, MyItem) 'MATCHED
+                            If IsNumeric(Field) AndAlso CDbl(Field) = CDbl(Mark1) Then ShowResult(bHighlight, MyItem) 'MATCHED
                         End If
 
                         If Not bIsDate And Not bIsNumber Then If Field = SearchBox.Text.ToUpper Then ShowResult(bHighlight, MyItem) 'MATCHED
@@ -69,8 +71,8 @@ Partial Public Class MainFrm
                     If MyItem.Text <> "Totals" And Not MyItem.Checked Then
                         Field = MyItem.SubItems(Grid1.Columns(ColumnsCmb.Text).Index).Text.ToUpper
                         Select Case Grid1.Columns(ColumnsCmb.Text).Tag
-                            Case "Date" : If Not CDate(Field) > CDate(Mark1) Then ShowResult(bHighlight, MyItem) 'MATCHED
-                            Case "Number", "Money" : If CDbl(Field) <= CDbl(Mark1) Then ShowResult(bHighlight, MyItem) 'MATCHED
+                            Case "Date" : If IsDate(Field) AndAlso Not CDate(Field) > CDate(Mark1) Then ShowResult(bHighlight, MyItem) 'MATCHED
+                            Case "Number", "Money" : If IsNumeric(Field) AndAlso CDbl(Field) <= CDbl(Mark1) Then ShowResult(bHighlight, MyItem) 'MATCHED
                             Case Else : If Not Field > Mark1 Then ShowResult(bHighlight, MyItem) 'MATCHED
                         End Select
                     End If
@@ -83,8 +85,8 @@ Partial Public Class MainFrm
                     If MyItem.Text <> "Totals" And Not MyItem.Checked Then
                         Field = MyItem.SubItems(Grid1.Columns(ColumnsCmb.Text).Index).Text.ToUpper
                         Select Case Grid1.Columns(ColumnsCmb.Text).Tag
-                            Case "Date" : If Not CDate(Field) < CDate(Mark1) Then ShowResult(bHighlight, MyItem) 'MATCHED
-                            Case "Number", "Money" : If CDbl(Field) >= CDbl(Mark1) Then ShowResult(bHighlight, MyItem) 'MATCHED
+                            Case "Date" : If IsDate(Field) AndAlso Not CDate(Field) < CDate(Mark1) Then ShowResult(bHighlight, MyItem) 'MATCHED
+                            Case "Number", "Money" : If IsNumeric(Field) AndAlso CDbl(Field) >= CDbl(Mark1) Then ShowResult(bHighlight, MyItem) 'MATCHED
                             Case Else : If Not Field < Mark1 Then ShowResult(bHighlight, MyItem) 'MATCHED
                         End Select
                     End If
@@ -97,9 +99,9 @@ Partial Public Class MainFrm
                     If MyItem.Text <> "Totals" And Not MyItem.Checked Then
                         Field = MyItem.SubItems(Grid1.Columns(ColumnsCmb.Text).Index).Text.ToUpper
                         Select Case Grid1.Columns(ColumnsCmb.Text).Tag
-                            Case "Date" : If Not IsDate(Field) Then ShowResult(bHighlight, MyItem) 'MATCHED
+                            Case "Date" : If Not IsDate(Field) Then Continue For 'NOT IN ANY RANGE
                                 If CDate(Field) >= CDate(Mark1) And CDate(Field) <= CDate(SearchBox2.Text) Then ShowResult(bHighlight, MyItem) 'MATCHED
-                            Case "Number", "Money" : If CDbl(Field) >= CDbl(Mark1) And CDbl(Field) <= CDbl(SearchBox2.Text) Then ShowResult(bHighlight, MyItem) 'MATCHED
+                            Case "Number", "Money" : If IsNumeric(Field) AndAlso (CDbl(Field) >= CDbl(Mark1) And CDbl(Field) <= CDbl(SearchBox2.Text)) Then ShowResult(bHighlight, MyItem) 'MATCHED
                             Case Else : If Field >= Mark1 And Field <= Mark2 Then ShowResult(bHighlight, MyItem) 'MATCHED
                         End Select
                     End If

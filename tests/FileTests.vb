@@ -114,15 +114,17 @@ Public Class FileTests
     End Sub
 
     <Fact>
-    Public Sub ImportCancelledInItsSaveDialogDeletesNoFile()
+    Public Sub ImportCancelledInItsSaveDialogStopsAndDeletesNoFile()
         NewDatabase("before import.vdc", "Name:Text")
         Dim sFile As String = NewPath("saved before import.vdc")
         Run(Sub() Main.SaveAsToolStripMenuItem.PerformClick(), Type(sFile))
         Dim sCsv As String = NewPath("import.csv")
         IO.File.WriteAllText(sCsv, "Name" & vbCrLf & "Apple" & vbCrLf)
         Run(Sub() Main.ImportToolStripMenuItem.PerformClick(),
-            Type(sCsv), Reply(DialogResult.OK), Reply(DialogResult.Cancel), Reply(DialogResult.Cancel))
+            Type(sCsv), Reply(DialogResult.OK), Reply(DialogResult.Cancel))
         Assert.True(IO.File.Exists(sFile))
+        Assert.Equal(sFile, Main.sFile)
+        Assert.Equal({"Index", "Name"}, Main.Grid1.Columns.Cast(Of ColumnHeader).Select(Function(c) c.Text))
     End Sub
 
     <Fact>

@@ -58,12 +58,12 @@ Public Class GridTests
     <Fact>
     Public Sub CheckedRowsAreInactiveGreyAndOutOfTheTotals()
         NewDatabase("active.vdc", "Name:Text", "Qty:Number")
-        AddRecords({"Apple", "2"}, {"Pear", "5"})
+        AddRecords({"Apple", "2"}, {"Pear", "5"}, {"Fig", "0.25"})
         Run(Sub() Main.Grid1.Items(1).Checked = True)
-        Assert.Equal("2", Main.Grid1.Items("Totals").SubItems(2).Text)
+        Assert.Equal("2.25", Main.Grid1.Items("Totals").SubItems(2).Text)
         Assert.Equal(Color.DarkGray, Main.Grid1.Items(1).BackColor)
         Run(Sub() Main.Grid1.Items(1).Checked = False)
-        Assert.Equal("7", Main.Grid1.Items("Totals").SubItems(2).Text)
+        Assert.Equal("7.25", Main.Grid1.Items("Totals").SubItems(2).Text)
 
         Run(Sub() Main.EditActiveStatusToolStripMenuItem.PerformClick())
         Assert.False(Main.Grid1.CheckBoxes)

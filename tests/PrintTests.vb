@@ -110,6 +110,13 @@ Public Class PrintTests
                                   Main.SelectedEntriesToolStripMenuItem.PerformClick()
                               End Sub))
         Assert.False(Main.bSelected)
+        ' A cancel in the Print dialog prints nothing, and the next print has all rows again.
+        Run(Sub()
+                Main.iPages = 0
+                Main.SelectedEntriesToolStripMenuItem.PerformClick()
+            End Sub, Reply(DialogResult.Cancel))
+        Assert.Equal(0, Main.iPages)
+        Assert.False(Main.bSelected)
 
         SetPrintOptions("", False, 72, "Name")
         Dim iActive As Integer = pages(Sub()

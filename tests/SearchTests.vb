@@ -37,11 +37,24 @@ Public Class SearchTests
         Assert.Equal("10", Main.SearchListView.Items("Totals").SubItems(2).Text)
         Assert.Equal({"Where Your Entry Is Found | Name | an", "Where Your Entry Is Found | Name | an"},
                      Main.FavoriteSearchesToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Skip(2).Select(Function(item) item.Text))
+
+        ' An older search tab, clicked again, is the one counted.
+        Dim olderTab As TabPage = Main.TabControl1.SelectedTab
+        Run(Sub()
+                Search(0, "Name", "e")
+                Main.NewTabToolStripMenuItem.PerformClick()
+                Main.TabControl1.SelectedTab = olderTab
+                Raise(Main.TabControl1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+            End Sub)
+        Assert.Equal("1 records.", Main.RecordCountPanel.Text)
+        Assert.Same(olderTab, Main.SearchListView.Parent)
     End Sub
 
     <Fact>
     Public Sub EachSearchTypeComparesByTheColumnType()
         SetUpFruit()
+        ' Its Qty, Price and When are neither numbers nor dates, so no comparison finds it.
+        AddRecords({"Apricot", "n/a", "n/a", "n/a"})
         Dim cases As New List(Of Tuple(Of Object(), String()))
         cases.Add(Tuple.Create(New Object() {1, "Name", "apple"}, {"Apple"}))
         cases.Add(Tuple.Create(New Object() {1, "Qty", "7"}, {"Cherry"}))
