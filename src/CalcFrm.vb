@@ -1,8 +1,9 @@
 Partial Public Class CalcFrm
 
     ''' <summary>
-    ''' Each entry is a snapshot of the whole formula text after a keypad or column click, so Back
-    ''' can restore the earlier text. Collection indexes start at 1.
+    ''' Each entry is a snapshot of the whole formula text: as loaded for the chosen column, then
+    ''' after each keypad or column click, so Back can restore the earlier text. Collection indexes
+    ''' start at 1.
     ''' </summary>
     Private Segments As New Collection
 
@@ -77,8 +78,9 @@ Partial Public Class CalcFrm
     Private Sub BackBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackBtn.Click
         On Error Resume Next
         ' Segments(Count - 1) is the snapshot before the newest one, so this restores the text as
-        ' it was one click ago.
-        FormulaBox.Text = Segments(Segments.Count - 1)
+        ' it was one click ago. With one snapshot or none there is no earlier text, so the box is
+        ' emptied.
+        FormulaBox.Text = If(Segments.Count > 1, Segments(Segments.Count - 1), "")
         Segments.Remove(Segments.Count)
     End Sub
 
@@ -97,12 +99,13 @@ Partial Public Class CalcFrm
 
                 If Not IsNumeric(inputArray(i)) Then
 
-                    ' Entries look like "Price| Qty * 2 " after Apply_Formula's padding, so the
-                    ' text before the first space is "Price|".
-                    tempLast = InStr(1, inputArray(i), " ")
+                    ' Entries look like "Price| Qty * 2 ", so the text before the "|" is the
+                    ' column name, "Price".
+                    tempLast = InStr(1, inputArray(i), "|")
                     tempFirst = Strings.Left(inputArray(i), tempLast - 1)
 
-                    ' If the earlier entry contains that text, the two entries trade places.
+                    ' If the earlier entry contains that name, the two entries trade places, so a
+                    ' column is calculated before the formulas that use it.
                     If InStr(1, inputArray(j - 1), tempFirst) > 0 Then
                         SwapValues(inputArray(j - 1), inputArray(i))
                     End If
@@ -128,6 +131,9 @@ Partial Public Class CalcFrm
         If MainFrm.ColumnFormulas.ContainsKey(ColumnList.Text) Then
             FormulaBox.Text = Trim(MainFrm.ColumnFormulas.Item(ColumnList.Text))
         End If
+        ' Back goes no further than the formula as loaded for this column.
+        Segments.Clear()
+        Segments.Add(FormulaBox.Text)
     End Sub
 
     ''' <summary>
@@ -151,8 +157,9 @@ Partial Public Class CalcFrm
 
         If FormulaBox.Text <> "" Then
             FormulaBox.Text = Trim(FormulaBox.Text)
-            ' The padding puts a space before the first token, which cBubbleSort relies on. The
-            ' column list reload trims it off.
+            ' The padding puts a space before the first token and after the last, which the
+            ' " column " matching of MainFrm.CalculateRow relies on. The column list reload trims it
+            ' off.
             MainFrm.ColumnFormulas.Add(ColumnList.Text, " " & FormulaBox.Text & " ")
         End If
 

@@ -175,8 +175,13 @@ Public Class DialogTests
 
     <Fact>
     Public Sub TheCalculationEditorBuildsAFormulaAndRecalculatesEveryRow()
-        NewDatabase("calc.vdc", "Name:Text", "Qty:Number", "Price:Money", "Total:Money")
-        AddRecords({"Apple", "2", "$1.50", ""}, {"Pear", "x", "$2.00", ""})
+        NewDatabase("calc.vdc", "Name:Text", "Qty:Number", "Price:Money", "Total:Money", "Tax:Money", "Gross:Money")
+        AddRecords({"Apple", "2", "$1.50", "", "", ""}, {"Pear", "x", "$2.00", "x", "", ""})
+        ' Formulas that use Total, there before it.
+        Run(Sub()
+                Main.ColumnFormulas.Add("Tax", " Total * 0.1 ")
+                Main.ColumnFormulas.Add("Gross", " Total + Tax ")
+            End Sub)
         Run(Sub() Main.ToolStripButton5.PerformClick(),
             Sub(dialog)
                 Dim calc As CalcFrm = dialog
@@ -196,7 +201,9 @@ Public Class DialogTests
                 calc.OK_Button.PerformClick()
             End Sub, Reply(DialogResult.Yes), Reply(DialogResult.OK))
         Assert.Equal(" Price * Qty + 1.5 ", Main.ColumnFormulas("Total"))
-        Assert.Equal({"1|Apple|2|$1.50|$4.50", "2|Pear|x|$2.00|0"}, Rows().Take(2))
+        Assert.Equal({"Total", "Tax", "Gross"}, Main.ColumnFormulas.Keys)
+        ' Pear's Qty and Total are not numbers, so each of its formulas fails.
+        Assert.Equal({"1|Apple|2|$1.50|$4.50|$0.45|$4.95", "2|Pear|x|$2.00|x|0|0"}, Rows().Take(2))
         Assert.Equal({Color.White, Color.Red}, Main.Grid1.Items.Cast(Of ListViewItem).Take(2).Select(Function(item) item.BackColor))
     End Sub
 
