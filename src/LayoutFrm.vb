@@ -104,6 +104,7 @@ Public Class LayoutFrm
             lblRuler.Text = nCnt
             PictureBox2.Controls.Add(lblRuler)
         Next
+        theGraph.Dispose()
         'Move all text boxes in front of clip art
         For Each obj As Control In DesignBox.Controls
             ' Text boxes and labels are moved in front so clip art loaded before them does not
@@ -152,7 +153,8 @@ Public Class LayoutFrm
                         ' with the platform's separator.
                         obj.Load(IO.Path.Combine(Application.StartupPath, MyRow.SubItems.Item(MainFrm.Grid1.Columns.Item(obj.Name).Index).Text))
                     End If
-                ElseIf obj.GetType.ToString.Contains("Text") Then
+                ElseIf obj.GetType.ToString.Contains("Text") Or obj.GetType.ToString.Contains("ComboBox") Then
+                    ' Text boxes and the combo boxes of List columns show the record's cell.
                     obj.Text = MyRow.SubItems.Item(MainFrm.Grid1.Columns.Item(obj.Name).Index).Text
                 End If
             Next
@@ -369,7 +371,8 @@ Public Class LayoutFrm
 
     Private Sub DesignBox_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DesignBox.MouseMove
         If DesignBox.PointToClient(Windows.Forms.Cursor.Position).X >= ToolStrip1.Width Then
-            hIndicator.Left = DesignBox.PointToClient(Windows.Forms.Cursor.Position).X
+            ' The indicator is on the form, so the tool strip's width is added, as in dragControl.
+            hIndicator.Left = DesignBox.PointToClient(Windows.Forms.Cursor.Position).X + ToolStrip1.Width
         End If
         If DesignBox.PointToClient(Windows.Forms.Cursor.Position).Y >= PictureBox1.Height Then
             vIndicator.Top = DesignBox.PointToClient(Windows.Forms.Cursor.Position).Y
@@ -416,6 +419,7 @@ Public Class LayoutFrm
         MainFrm.bCalcErrors = False
         Dim MyRow As New ListViewItem
         MyRow = MainFrm.Grid1.Items.Item(CurrentIndex)
+        If MyRow.Text = "Totals" Then Exit Sub
         'Update totals
         MainFrm.UpdateTotals(MainFrm.Grid1, MyRow, False)
         For Each COl As ColumnHeader In MainFrm.Grid1.Columns
@@ -446,7 +450,8 @@ Public Class LayoutFrm
     Private Sub Clear_Btn(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearBtn.Click
         For Each ob As Control In DesignBox.Controls
             If ob.GetType.ToString.Contains("TextBox") Then ob.Text = ""
-            If ob.GetType.ToString.Contains("Picture") Then ob.BackgroundImage = Nothing
+            ' A field picture is loaded into Image and its file name kept in Text; clip art stays.
+            If ob.GetType.ToString.Contains("Picture") And ob.Tag <> "Clip" Then CType(ob, PictureBox).Image = Nothing : ob.Text = ""
         Next
     End Sub
 
@@ -456,6 +461,8 @@ Public Class LayoutFrm
             DesignBox.Controls.Remove(CurrentObject)
             tHandle.Visible = False
         Else
+            ' The Totals row, where the index is left after the last record is deleted, stays.
+            If MainFrm.Grid1.Items.Item(CurrentIndex).Text = "Totals" Then Exit Sub
             ' The False call takes this row out of the totals before it leaves the grid.
             MainFrm.UpdateTotals(MainFrm.Grid1, MainFrm.Grid1.Items.Item(CurrentIndex), False)
             MainFrm.Grid1.Items.Remove(MainFrm.Grid1.Items.Item(CurrentIndex))
@@ -529,6 +536,9 @@ Public Class LayoutFrm
         ' Count - 2 leaves out the final grid row. With fewer than two rows the navigation buttons
         ' do nothing.
         If sender.Text = "Last" Then CurrentIndex = MainFrm.Grid1.Items.Count - 2
+        ' Back stops at the first record and Next at the last, before the Totals row.
+        If CurrentIndex < 0 Then CurrentIndex = 0
+        If CurrentIndex > MainFrm.Grid1.Items.Count - 2 Then CurrentIndex = MainFrm.Grid1.Items.Count - 2
         LoadData(CurrentIndex)
     End Sub
 
@@ -590,6 +600,8 @@ Public Class LayoutFrm
     Private Sub LayoutFrm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' Arrow keys 37 to 40 move the selected control by 10 px with snap on, the same step as
         ' drag snapping, or by 1 px with snap off. KeyPreview lets the form see these keys first.
+        ' On a locked form the keys are left to the box being typed in.
+        If LockButton.Checked Then Exit Sub
         Select Case e.KeyValue
             Case 40
                 If Snap.Checked Then

@@ -40,11 +40,16 @@ Public Class LayoutTests
 
                 layout.LockButton.PerformClick()
                 Assert.Equal("Apple", Element(layout, "Name").Text)
+                ' On the locked form the arrow keys are the text box's, and move nothing.
+                Raise(layout, "OnKeyDown", New KeyEventArgs(Keys.Down))
+                Assert.Equal(135, Element(layout, "Name").Top)
                 Element(layout, "Name").Text = "Pear"
                 Element(layout, "Qty").Text = ""
                 Element(layout, "Kind").Text = "Nut"
                 Raise(Element(layout, "Photo"), "OnDoubleClick", EventArgs.Empty)
                 layout.AddRecordBtn.PerformClick()
+                layout.nextBtn.PerformClick()
+                ' Next on the last record stays on it, short of the Totals row.
                 layout.nextBtn.PerformClick()
                 Assert.Equal("Pear", Element(layout, "Name").Text)
                 Assert.NotNull(CType(Element(layout, "Photo"), PictureBox).Image)
@@ -52,6 +57,7 @@ Public Class LayoutTests
                 layout.UpdateRecordBtn.PerformClick()
                 layout.homeBtn.PerformClick()
                 Assert.Equal("Apple", Element(layout, "Name").Text)
+                Assert.Equal("Fruit", Element(layout, "Kind").Text)
                 layout.DeleteObjectBtn.PerformClick()
                 layout.Close()
             End Sub, Type(sPicture))
