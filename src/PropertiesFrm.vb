@@ -330,6 +330,8 @@ Skip:
             Exit Sub
         End If
         newname = Replace(newname, " ", "_")
+        ' The same name again renames nothing; the formula loop below would never end.
+        If newname = ListBox1.SelectedItems(0).Text Then Exit Sub
 
         ' Only the header text changes here. The list item still holds the old name, and the steps
         ' below use it as the old key until the list is refreshed at the end.
@@ -338,11 +340,10 @@ Skip:
         Me.Cursor = Cursors.WaitCursor
 
         If MainFrm.LayoutElements.ContainsKey(ListBox1.SelectedItems(0).Text) Then
-            ' Moves the entry from the old name to the new one by way of the key "Temp".
-            MainFrm.LayoutElements.Add("Temp", MainFrm.LayoutElements.Item(ListBox1.SelectedItems(0).Text))
+            ' Moves the entry from the old name to the new one, as is done for the formula below.
+            findstring = MainFrm.LayoutElements.Item(ListBox1.SelectedItems(0).Text)
             MainFrm.LayoutElements.Remove(ListBox1.SelectedItems(0).Text)
-            MainFrm.LayoutElements.Add(newname, MainFrm.LayoutElements.Item("Temp"))
-            MainFrm.LayoutElements.Remove("Temp")
+            MainFrm.LayoutElements.Add(newname, findstring)
         End If
 
         If MainFrm.ColumnFormulas.ContainsKey(ListBox1.SelectedItems(0).Text) Then

@@ -47,10 +47,14 @@ Public Class DialogTests
                              properties.RenameBtn.PerformClick()
                              SelectColumn(properties, "Price")
                              properties.ToolStripButton3.PerformClick()
+                             ' A rename to the same name, of a column that a formula uses, changes nothing.
+                             SelectColumn(properties, "Qty")
+                             properties.RenameBtn.PerformClick()
                          End Sub),
             Reply(DialogResult.Yes),
             Type("Price"),
-            Reply(DialogResult.Yes), Reply(DialogResult.Yes))
+            Reply(DialogResult.Yes), Reply(DialogResult.Yes),
+            Type("Qty"))
         Assert.Equal({"Index:Index", "Name:Text", "Qty:Number", "Price:Money", "Total:Number"}, Main.Grid1.Columns.Cast(Of ColumnHeader).Select(Function(c) c.Text & ":" & c.Tag))
         Assert.Equal({"1|Apple|2|$12.50|0", "2|Pear|3|$12.00|0", "Totals||5|0|0"}, Rows())
         Assert.Equal(" Price * Qty ", Main.ColumnFormulas("Total"))
