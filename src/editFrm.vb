@@ -20,7 +20,10 @@ Public Class editFrm
     End Sub
     Private Sub LoadBoxes()
         If MainFrm.Grid1.Columns.Count <= 1 Then
-            Me.Dispose()
+            ' With no column to edit the form closes, once its message loop runs: disposed during
+            ' Load, it would leave ShowDialog a disposed form.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+            Exit Sub
         End If
         For Each col As ColumnHeader In MainFrm.Grid1.Columns
             If col.Tag = "Index" Then Continue For
@@ -79,6 +82,13 @@ Public Class editFrm
     End Sub
 
     Private Sub AddRecord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripButton.Click 'Add Button
+        ' A value already in a UNIQUE column is checked before the row is added; No leaves the
+        ' record unadded, with that box emptied.
+        For Each ctrl As Control In FlowLayoutPanel1.Controls
+            If ctrl.GetType.ToString.Contains("Text") AndAlso InStr(MainFrm.EntryOptions(ctrl.Tag), "|UNIQUE") <> 0 AndAlso MainFrm.DuplicateCheck(ctrl.Text, ctrl.Tag) Then
+                If MsgBox("This column is for for unique values only. Ignore?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then ctrl.Text = "" : Exit Sub
+            End If
+        Next
         EditRecord(True, e)
         NewRecord_Click(sender, e)
     End Sub
@@ -142,6 +152,8 @@ Public Class editFrm
     End Sub
 
     Private Sub deleteRowBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles deleteRowBtn.Click
+        ' The Totals row, where the index is left after the last record is deleted, stays.
+        If MainFrm.Grid1.Items(CurrentIndex).Text = "Totals" Then Exit Sub
         ' Remove the row's values from the totals first, while the item still exists.
         MainFrm.UpdateTotals(MainFrm.Grid1, MainFrm.Grid1.Items(CurrentIndex), False)
         MainFrm.Grid1.Items(CurrentIndex).Remove()
@@ -154,12 +166,14 @@ Public Class editFrm
     End Sub
 
     Private Sub backBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backBtn.Click
-        CurrentIndex -= 1
+        ' Back stops at the first record.
+        If CurrentIndex > 0 Then CurrentIndex -= 1
         LoadData(CurrentIndex)
     End Sub
 
     Private Sub nextBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nextBtn.Click
-        CurrentIndex += 1
+        ' Next stops at the last record, before the Totals row, as Last does.
+        If CurrentIndex < MainFrm.Grid1.Items.Count - 2 Then CurrentIndex += 1
         LoadData(CurrentIndex)
     End Sub
 
@@ -216,8 +230,8 @@ Public Class editFrm
                 If SubFormat = "DATE" Then
                     ctrl.Text = Date.Today
                 ElseIf SubFormat = "UNIQUE" Then
-                    ' The check is made against the value still in the box from the previous
-                    ' entry.
+                    ' The check is made against the value still in the box; after Add the box is
+                    ' empty, as Add has checked its value.
                     If MainFrm.DuplicateCheck(ctrl.Text, ctrl.Tag) Then
                         If MsgBox("This column is for for unique values only. Ignore?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then ctrl.Text = ""
                     End If

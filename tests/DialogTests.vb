@@ -120,9 +120,14 @@ Public Class DialogTests
                 boxes(2).Text = "A1"
                 edit.NewRecord.PerformClick()
                 Assert.Equal("", boxes(2).Text)
+                ' Add asks before a second A1 is added; No adds nothing.
+                boxes(2).Text = "A1"
+                edit.NewToolStripButton.PerformClick()
+                Assert.Equal("", boxes(2).Text)
                 edit.Close()
-            End Sub, Reply(DialogResult.No))
+            End Sub, Reply(DialogResult.No), Reply(DialogResult.No))
         Assert.Equal("1|Nut|" & CStr(Date.Today) & "|A1|42|Market", Rows()(0))
+        Assert.Equal(2, Main.Grid1.Items.Count)
         Assert.Equal("No|SERIAL|42", Main.EntryOptions("No"))
     End Sub
 
@@ -156,10 +161,13 @@ Public Class DialogTests
                 Assert.True(DrawsText(edit.FlowLayoutPanel1.Controls.OfType(Of Label).First()))
                 edit.lastBtn.PerformClick()
                 Assert.Equal("Fig", box("Name").Text)
+                ' Next on the last record and Back on the first stay where they are.
+                edit.nextBtn.PerformClick()
                 edit.backBtn.PerformClick()
                 Assert.Equal("Pear", box("Name").Text)
                 edit.homeBtn.PerformClick()
                 Assert.Equal("Apple", box("Name").Text)
+                edit.backBtn.PerformClick()
                 edit.nextBtn.PerformClick()
                 box("Qty").Text = "4"
                 box("Price").Text = "2.5"
@@ -169,12 +177,17 @@ Public Class DialogTests
                 edit.updateBtn.PerformClick()
                 edit.homeBtn.PerformClick()
                 edit.deleteRowBtn.PerformClick()
+                ' Once the last record is deleted, the Totals row is left where it was; a second
+                ' Delete leaves it.
+                edit.lastBtn.PerformClick()
+                edit.deleteRowBtn.PerformClick()
+                edit.deleteRowBtn.PerformClick()
                 edit.SaveToolStripButton.PerformClick()
                 edit.Close()
             End Sub)
-        Assert.Equal({"2|Pear|4|$2.50|$10.00", "3|Fig|1|$4.00|$4.00", "Totals||5|$6.50|$14.00"}, Rows())
+        Assert.Equal({"2|Pear|4|$2.50|$10.00", "Totals||4|$2.50|$10.00"}, Rows())
         Run(Sub() Main.OpenToolStripButton.PerformClick(), Type(sFile))
-        Assert.Equal({"1|Pear|4|$2.50|$10.00", "2|Fig|1|$4.00|$4.00", "Totals||5|$6.50|$14.00"}, Rows())
+        Assert.Equal({"1|Pear|4|$2.50|$10.00", "Totals||4|$2.50|$10.00"}, Rows())
     End Sub
 
     <Fact>
