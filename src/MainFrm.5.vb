@@ -30,7 +30,8 @@ Partial Public Class MainFrm
         End If
 
         MsgBox("Now you will be asked to enter the name of the file you want to save your imported file as and to select it's location.", MsgBoxStyle.Information, Nothing)
-        ' The dialog keeps the last name used, so the name is cleared first. A cancel stops the import.
+        ' The dialog keeps the last name used, so the name is cleared first. A cancel stops the
+        ' import.
         SaveFileDialog1.FileName = ""
         If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
             Return

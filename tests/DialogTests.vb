@@ -194,7 +194,7 @@ Public Class DialogTests
     Public Sub TheCalculationEditorBuildsAFormulaAndRecalculatesEveryRow()
         NewDatabase("calc.vdc", "Name:Text", "Qty:Number", "Price:Money", "Total:Money", "Tax:Money", "Gross:Money")
         AddRecords({"Apple", "2", "$1.50", "", "", ""}, {"Pear", "x", "$2.00", "x", "", ""})
-        ' Formulas that use Total, there before it.
+        ' Formulas that use Total, entered before Total's own.
         Run(Sub()
                 Main.ColumnFormulas.Add("Tax", " Total * 0.1 ")
                 Main.ColumnFormulas.Add("Gross", " Total + Tax ")
