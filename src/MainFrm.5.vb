@@ -36,6 +36,13 @@ Partial Public Class MainFrm
         If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
             Return
         End If
+        Dim sDelimiters As String
+        sDelimiters = InputBox("Enter Column Seperator To Use. Default Is Comma.", "Enter Delimiter", ",")
+        ' A cancelled InputBox returns an empty string, which equals Nothing here. It is asked
+        ' before anything is deleted or cleared, so a cancel leaves the open database as it was.
+        If sDelimiters = Nothing Then
+            Return
+        End If
         ' An existing file at the chosen path is deleted before the import is written there.
         If System.IO.File.Exists(SaveFileDialog1.FileName) Then
             Kill(SaveFileDialog1.FileName)
@@ -66,12 +73,6 @@ Partial Public Class MainFrm
             'If any lines are corrupt, report an error and continue parsing.
 
             MyReader.TextFieldType = FileIO.FieldType.Delimited
-            Dim sDelimiters As String
-            sDelimiters = InputBox("Enter Column Seperator To Use. Default Is Comma.", "Enter Delimiter", ",")
-            ' A cancelled InputBox returns an empty string, which equals Nothing here.
-            If sDelimiters = Nothing Then
-                Return
-            End If
             ' The whole entered text is used as a single delimiter.
             MyReader.SetDelimiters(sDelimiters)
             Me.Cursor = Cursors.WaitCursor

@@ -106,11 +106,14 @@ Public Class FileTests
 
     <Fact>
     Public Sub ImportStopsWhenTheDelimiterPromptIsCancelled()
+        Dim sFile As String = NewDatabase("cancelled.vdc", "Name:Text")
         Dim sCsv As String = NewPath("cancelled.csv")
         IO.File.WriteAllText(sCsv, "Name,Qty" & vbCrLf & "Apple,3" & vbCrLf)
         Run(Sub() Main.ImportToolStripMenuItem.PerformClick(),
-            Type(sCsv), Reply(DialogResult.OK), Type(NewPath("cancelled.vdc")), Reply(DialogResult.Cancel))
-        Assert.Empty(Main.Grid1.Items)
+            Type(sCsv), Reply(DialogResult.OK), Type(sFile), Reply(DialogResult.Yes), Reply(DialogResult.Cancel))
+        Assert.True(IO.File.Exists(sFile))
+        Assert.Equal(sFile, Main.sFile)
+        Assert.Equal({"Totals|"}, Rows())
     End Sub
 
     <Fact>
