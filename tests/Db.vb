@@ -6,8 +6,8 @@ Public Module Db
     Private ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "vdc-tests-" & Guid.NewGuid().ToString("N"))
 
     ''' <summary>A path in this run's own folder, for a file that does not exist yet. The folder holds no
-    ''' .png, .jpg, .gif or .tif file: Mono's file dialogs make thumbnails of those on a thread that
-    ''' can deadlock with the dialog's closing.</summary>
+    ''' .bmp, .png, .jpg, .gif or .tif file (pictures are saved as .dib): Mono's file dialogs make
+    ''' thumbnails of those on a thread that can deadlock with the dialog's closing.</summary>
     Public Function NewPath(ByVal name As String) As String
         IO.Directory.CreateDirectory(Folder)
         Return IO.Path.Combine(Folder, name)

@@ -9,7 +9,7 @@ Public Class LayoutTests
         Dim sFile As String = NewDatabase("layout.vdc", "Name:Text", "Qty:Number", "Kind:Text", "Photo:Picture")
         Run(Sub() Main.EntryOptions.Add("Kind", "Kind|LIST|Fruit|Nut"))
         AddRecords({"Apple", "2", "Fruit", ""})
-        Dim sPicture As String = NewPath("photo.bmp")
+        Dim sPicture As String = NewPath("photo.dib")
         Using image As New Bitmap(8, 8)
             image.Save(sPicture, Imaging.ImageFormat.Bmp)
         End Using
@@ -81,7 +81,7 @@ Public Class LayoutTests
     Public Sub UpdateRecordStoresThePictureOfTheRecordOnScreen()
         NewDatabase("formpicture.vdc", "Name:Text", "Photo:Picture")
         AddRecords({"Bob", ""}, {"Carol", ""})
-        Dim sPicture As String = NewPath("bob.bmp")
+        Dim sPicture As String = NewPath("bob.dib")
         Using image As New Bitmap(8, 8)
             image.Save(sPicture, Imaging.ImageFormat.Bmp)
         End Using

@@ -139,7 +139,7 @@ Public Class PrintTests
     Public Sub FormViewPrintsAndPreviewsItsFieldsWithTheRecordsValues()
         NewDatabase("formprint.vdc", "Name:Text")
         AddRecords({"Apple"})
-        Dim sPreview As String = NewPath("formpreview.bmp")
+        Dim sPreview As String = NewPath("formpreview.dib")
         Dim sPdf As String = PrintedPdf(Sub() Main.ToolStripButton4.PerformClick(),
             Sub(dialog)
                 Dim layout As LayoutFrm = dialog
