@@ -1,5 +1,3 @@
-Imports System.IO.Path
-Imports System.Drawing.Printing
 Imports System.Math
 
 Partial Public Class MainFrm : Inherits Form

@@ -1,6 +1,4 @@
 Imports System.IO
-Imports VisualDatabaseCreator.AddInTypes
-Imports VisualDatabaseCreator.XmlTreeViewListBuilder
 
 Partial Public Class MainFrm
     Inherits System.Windows.Forms.Form

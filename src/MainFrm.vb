@@ -1,9 +1,3 @@
-Imports System.ComponentModel
-Imports System.Security.Cryptography
-Imports System.String
-Imports System.Drawing.Imaging
-Imports System.Drawing.Drawing2D
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class MainFrm
     Inherits System.Windows.Forms.Form

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Adding, deleting, renaming and retyping columns act on MainFrm.Grid1 at once. OK commits only
 ''' the running-total choices, and Cancel undoes nothing.
