@@ -30,28 +30,28 @@ Partial Class CalcFrm
         Me.ColumnList = New System.Windows.Forms.ListBox
         Me.Label2 = New System.Windows.Forms.Label
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
-        Me.Button15 = New System.Windows.Forms.Button
-        Me.Button14 = New System.Windows.Forms.Button
+        Me.CloseBracketBtn = New System.Windows.Forms.Button
+        Me.OpenBracketBtn = New System.Windows.Forms.Button
         Me.ClearBtn = New System.Windows.Forms.Button
         Me.PeriodBtn = New System.Windows.Forms.Button
         Me.BackBtn = New System.Windows.Forms.Button
-        Me.Button13 = New System.Windows.Forms.Button
-        Me.Button12 = New System.Windows.Forms.Button
-        Me.Button11 = New System.Windows.Forms.Button
-        Me.Button10 = New System.Windows.Forms.Button
-        Me.Button9 = New System.Windows.Forms.Button
-        Me.Button8 = New System.Windows.Forms.Button
-        Me.Button7 = New System.Windows.Forms.Button
-        Me.Button6 = New System.Windows.Forms.Button
-        Me.Button5 = New System.Windows.Forms.Button
-        Me.Button4 = New System.Windows.Forms.Button
-        Me.Button3 = New System.Windows.Forms.Button
-        Me.Button2 = New System.Windows.Forms.Button
-        Me.Button1 = New System.Windows.Forms.Button
-        Me.Button0 = New System.Windows.Forms.Button
+        Me.DivideBtn = New System.Windows.Forms.Button
+        Me.TimesBtn = New System.Windows.Forms.Button
+        Me.MinusBtn = New System.Windows.Forms.Button
+        Me.PlusBtn = New System.Windows.Forms.Button
+        Me.Digit0Btn = New System.Windows.Forms.Button
+        Me.Digit2Btn = New System.Windows.Forms.Button
+        Me.Digit3Btn = New System.Windows.Forms.Button
+        Me.Digit4Btn = New System.Windows.Forms.Button
+        Me.Digit9Btn = New System.Windows.Forms.Button
+        Me.Digit8Btn = New System.Windows.Forms.Button
+        Me.Digit7Btn = New System.Windows.Forms.Button
+        Me.Digit6Btn = New System.Windows.Forms.Button
+        Me.Digit5Btn = New System.Windows.Forms.Button
+        Me.Digit1Btn = New System.Windows.Forms.Button
         Me.CurrentColumns = New System.Windows.Forms.ListBox
-        Me.Button16 = New System.Windows.Forms.Button
-        Me.Button17 = New System.Windows.Forms.Button
+        Me.ApplyFormulaBtn = New System.Windows.Forms.Button
+        Me.RecalculateBtn = New System.Windows.Forms.Button
         Me.TableLayoutPanel1.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
         Me.SuspendLayout()
@@ -132,25 +132,25 @@ Partial Class CalcFrm
         '
         'GroupBox1
         '
-        Me.GroupBox1.Controls.Add(Me.Button15)
-        Me.GroupBox1.Controls.Add(Me.Button14)
+        Me.GroupBox1.Controls.Add(Me.CloseBracketBtn)
+        Me.GroupBox1.Controls.Add(Me.OpenBracketBtn)
         Me.GroupBox1.Controls.Add(Me.ClearBtn)
         Me.GroupBox1.Controls.Add(Me.PeriodBtn)
         Me.GroupBox1.Controls.Add(Me.BackBtn)
-        Me.GroupBox1.Controls.Add(Me.Button13)
-        Me.GroupBox1.Controls.Add(Me.Button12)
-        Me.GroupBox1.Controls.Add(Me.Button11)
-        Me.GroupBox1.Controls.Add(Me.Button10)
-        Me.GroupBox1.Controls.Add(Me.Button9)
-        Me.GroupBox1.Controls.Add(Me.Button8)
-        Me.GroupBox1.Controls.Add(Me.Button7)
-        Me.GroupBox1.Controls.Add(Me.Button6)
-        Me.GroupBox1.Controls.Add(Me.Button5)
-        Me.GroupBox1.Controls.Add(Me.Button4)
-        Me.GroupBox1.Controls.Add(Me.Button3)
-        Me.GroupBox1.Controls.Add(Me.Button2)
-        Me.GroupBox1.Controls.Add(Me.Button1)
-        Me.GroupBox1.Controls.Add(Me.Button0)
+        Me.GroupBox1.Controls.Add(Me.DivideBtn)
+        Me.GroupBox1.Controls.Add(Me.TimesBtn)
+        Me.GroupBox1.Controls.Add(Me.MinusBtn)
+        Me.GroupBox1.Controls.Add(Me.PlusBtn)
+        Me.GroupBox1.Controls.Add(Me.Digit0Btn)
+        Me.GroupBox1.Controls.Add(Me.Digit2Btn)
+        Me.GroupBox1.Controls.Add(Me.Digit3Btn)
+        Me.GroupBox1.Controls.Add(Me.Digit4Btn)
+        Me.GroupBox1.Controls.Add(Me.Digit9Btn)
+        Me.GroupBox1.Controls.Add(Me.Digit8Btn)
+        Me.GroupBox1.Controls.Add(Me.Digit7Btn)
+        Me.GroupBox1.Controls.Add(Me.Digit6Btn)
+        Me.GroupBox1.Controls.Add(Me.Digit5Btn)
+        Me.GroupBox1.Controls.Add(Me.Digit1Btn)
         Me.GroupBox1.Controls.Add(Me.CurrentColumns)
         Me.GroupBox1.ForeColor = System.Drawing.Color.Black
         Me.GroupBox1.Location = New System.Drawing.Point(12, 137)
@@ -160,23 +160,23 @@ Partial Class CalcFrm
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Controls"
         '
-        'Button15
+        'CloseBracketBtn
         '
-        Me.Button15.Location = New System.Drawing.Point(243, 51)
-        Me.Button15.Name = "Button15"
-        Me.Button15.Size = New System.Drawing.Size(37, 30)
-        Me.Button15.TabIndex = 19
-        Me.Button15.Text = ")"
-        Me.Button15.UseVisualStyleBackColor = True
+        Me.CloseBracketBtn.Location = New System.Drawing.Point(243, 51)
+        Me.CloseBracketBtn.Name = "CloseBracketBtn"
+        Me.CloseBracketBtn.Size = New System.Drawing.Size(37, 30)
+        Me.CloseBracketBtn.TabIndex = 19
+        Me.CloseBracketBtn.Text = ")"
+        Me.CloseBracketBtn.UseVisualStyleBackColor = True
         '
-        'Button14
+        'OpenBracketBtn
         '
-        Me.Button14.Location = New System.Drawing.Point(243, 15)
-        Me.Button14.Name = "Button14"
-        Me.Button14.Size = New System.Drawing.Size(37, 30)
-        Me.Button14.TabIndex = 18
-        Me.Button14.Text = "("
-        Me.Button14.UseVisualStyleBackColor = True
+        Me.OpenBracketBtn.Location = New System.Drawing.Point(243, 15)
+        Me.OpenBracketBtn.Name = "OpenBracketBtn"
+        Me.OpenBracketBtn.Size = New System.Drawing.Size(37, 30)
+        Me.OpenBracketBtn.TabIndex = 18
+        Me.OpenBracketBtn.Text = "("
+        Me.OpenBracketBtn.UseVisualStyleBackColor = True
         '
         'ClearBtn
         '
@@ -205,131 +205,131 @@ Partial Class CalcFrm
         Me.BackBtn.Text = "Back"
         Me.BackBtn.UseVisualStyleBackColor = True
         '
-        'Button13
+        'DivideBtn
         '
-        Me.Button13.Location = New System.Drawing.Point(304, 133)
-        Me.Button13.Name = "Button13"
-        Me.Button13.Size = New System.Drawing.Size(37, 30)
-        Me.Button13.TabIndex = 14
-        Me.Button13.Text = "/"
-        Me.Button13.UseVisualStyleBackColor = True
+        Me.DivideBtn.Location = New System.Drawing.Point(304, 133)
+        Me.DivideBtn.Name = "DivideBtn"
+        Me.DivideBtn.Size = New System.Drawing.Size(37, 30)
+        Me.DivideBtn.TabIndex = 14
+        Me.DivideBtn.Text = "/"
+        Me.DivideBtn.UseVisualStyleBackColor = True
         '
-        'Button12
+        'TimesBtn
         '
-        Me.Button12.Location = New System.Drawing.Point(304, 93)
-        Me.Button12.Name = "Button12"
-        Me.Button12.Size = New System.Drawing.Size(37, 30)
-        Me.Button12.TabIndex = 13
-        Me.Button12.Text = "*"
-        Me.Button12.UseVisualStyleBackColor = True
+        Me.TimesBtn.Location = New System.Drawing.Point(304, 93)
+        Me.TimesBtn.Name = "TimesBtn"
+        Me.TimesBtn.Size = New System.Drawing.Size(37, 30)
+        Me.TimesBtn.TabIndex = 13
+        Me.TimesBtn.Text = "*"
+        Me.TimesBtn.UseVisualStyleBackColor = True
         '
-        'Button11
+        'MinusBtn
         '
-        Me.Button11.Location = New System.Drawing.Point(304, 58)
-        Me.Button11.Name = "Button11"
-        Me.Button11.Size = New System.Drawing.Size(37, 30)
-        Me.Button11.TabIndex = 12
-        Me.Button11.Text = "-"
-        Me.Button11.UseVisualStyleBackColor = True
+        Me.MinusBtn.Location = New System.Drawing.Point(304, 58)
+        Me.MinusBtn.Name = "MinusBtn"
+        Me.MinusBtn.Size = New System.Drawing.Size(37, 30)
+        Me.MinusBtn.TabIndex = 12
+        Me.MinusBtn.Text = "-"
+        Me.MinusBtn.UseVisualStyleBackColor = True
         '
-        'Button10
+        'PlusBtn
         '
-        Me.Button10.Location = New System.Drawing.Point(304, 19)
-        Me.Button10.Name = "Button10"
-        Me.Button10.Size = New System.Drawing.Size(37, 30)
-        Me.Button10.TabIndex = 11
-        Me.Button10.Text = "+"
-        Me.Button10.UseVisualStyleBackColor = True
+        Me.PlusBtn.Location = New System.Drawing.Point(304, 19)
+        Me.PlusBtn.Name = "PlusBtn"
+        Me.PlusBtn.Size = New System.Drawing.Size(37, 30)
+        Me.PlusBtn.TabIndex = 11
+        Me.PlusBtn.Text = "+"
+        Me.PlusBtn.UseVisualStyleBackColor = True
         '
-        'Button9
+        'Digit0Btn
         '
-        Me.Button9.Location = New System.Drawing.Point(116, 126)
-        Me.Button9.Name = "Button9"
-        Me.Button9.Size = New System.Drawing.Size(37, 30)
-        Me.Button9.TabIndex = 10
-        Me.Button9.Text = "0"
-        Me.Button9.UseVisualStyleBackColor = True
+        Me.Digit0Btn.Location = New System.Drawing.Point(116, 126)
+        Me.Digit0Btn.Name = "Digit0Btn"
+        Me.Digit0Btn.Size = New System.Drawing.Size(37, 30)
+        Me.Digit0Btn.TabIndex = 10
+        Me.Digit0Btn.Text = "0"
+        Me.Digit0Btn.UseVisualStyleBackColor = True
         '
-        'Button8
+        'Digit2Btn
         '
-        Me.Button8.Location = New System.Drawing.Point(160, 15)
-        Me.Button8.Name = "Button8"
-        Me.Button8.Size = New System.Drawing.Size(37, 30)
-        Me.Button8.TabIndex = 9
-        Me.Button8.Text = "2"
-        Me.Button8.UseVisualStyleBackColor = True
+        Me.Digit2Btn.Location = New System.Drawing.Point(160, 15)
+        Me.Digit2Btn.Name = "Digit2Btn"
+        Me.Digit2Btn.Size = New System.Drawing.Size(37, 30)
+        Me.Digit2Btn.TabIndex = 9
+        Me.Digit2Btn.Text = "2"
+        Me.Digit2Btn.UseVisualStyleBackColor = True
         '
-        'Button7
+        'Digit3Btn
         '
-        Me.Button7.Location = New System.Drawing.Point(200, 15)
-        Me.Button7.Name = "Button7"
-        Me.Button7.Size = New System.Drawing.Size(37, 30)
-        Me.Button7.TabIndex = 8
-        Me.Button7.Text = "3"
-        Me.Button7.UseVisualStyleBackColor = True
+        Me.Digit3Btn.Location = New System.Drawing.Point(200, 15)
+        Me.Digit3Btn.Name = "Digit3Btn"
+        Me.Digit3Btn.Size = New System.Drawing.Size(37, 30)
+        Me.Digit3Btn.TabIndex = 8
+        Me.Digit3Btn.Text = "3"
+        Me.Digit3Btn.UseVisualStyleBackColor = True
         '
-        'Button6
+        'Digit4Btn
         '
-        Me.Button6.Location = New System.Drawing.Point(114, 51)
-        Me.Button6.Name = "Button6"
-        Me.Button6.Size = New System.Drawing.Size(37, 30)
-        Me.Button6.TabIndex = 7
-        Me.Button6.Text = "4"
-        Me.Button6.UseVisualStyleBackColor = True
+        Me.Digit4Btn.Location = New System.Drawing.Point(114, 51)
+        Me.Digit4Btn.Name = "Digit4Btn"
+        Me.Digit4Btn.Size = New System.Drawing.Size(37, 30)
+        Me.Digit4Btn.TabIndex = 7
+        Me.Digit4Btn.Text = "4"
+        Me.Digit4Btn.UseVisualStyleBackColor = True
         '
-        'Button5
+        'Digit9Btn
         '
-        Me.Button5.Location = New System.Drawing.Point(202, 90)
-        Me.Button5.Name = "Button5"
-        Me.Button5.Size = New System.Drawing.Size(37, 30)
-        Me.Button5.TabIndex = 6
-        Me.Button5.Text = "9"
-        Me.Button5.UseVisualStyleBackColor = True
+        Me.Digit9Btn.Location = New System.Drawing.Point(202, 90)
+        Me.Digit9Btn.Name = "Digit9Btn"
+        Me.Digit9Btn.Size = New System.Drawing.Size(37, 30)
+        Me.Digit9Btn.TabIndex = 6
+        Me.Digit9Btn.Text = "9"
+        Me.Digit9Btn.UseVisualStyleBackColor = True
         '
-        'Button4
+        'Digit8Btn
         '
-        Me.Button4.Location = New System.Drawing.Point(159, 90)
-        Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(37, 30)
-        Me.Button4.TabIndex = 5
-        Me.Button4.Text = "8"
-        Me.Button4.UseVisualStyleBackColor = True
+        Me.Digit8Btn.Location = New System.Drawing.Point(159, 90)
+        Me.Digit8Btn.Name = "Digit8Btn"
+        Me.Digit8Btn.Size = New System.Drawing.Size(37, 30)
+        Me.Digit8Btn.TabIndex = 5
+        Me.Digit8Btn.Text = "8"
+        Me.Digit8Btn.UseVisualStyleBackColor = True
         '
-        'Button3
+        'Digit7Btn
         '
-        Me.Button3.Location = New System.Drawing.Point(114, 90)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(37, 30)
-        Me.Button3.TabIndex = 4
-        Me.Button3.Text = "7"
-        Me.Button3.UseVisualStyleBackColor = True
+        Me.Digit7Btn.Location = New System.Drawing.Point(114, 90)
+        Me.Digit7Btn.Name = "Digit7Btn"
+        Me.Digit7Btn.Size = New System.Drawing.Size(37, 30)
+        Me.Digit7Btn.TabIndex = 4
+        Me.Digit7Btn.Text = "7"
+        Me.Digit7Btn.UseVisualStyleBackColor = True
         '
-        'Button2
+        'Digit6Btn
         '
-        Me.Button2.Location = New System.Drawing.Point(202, 51)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(37, 30)
-        Me.Button2.TabIndex = 3
-        Me.Button2.Text = "6"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.Digit6Btn.Location = New System.Drawing.Point(202, 51)
+        Me.Digit6Btn.Name = "Digit6Btn"
+        Me.Digit6Btn.Size = New System.Drawing.Size(37, 30)
+        Me.Digit6Btn.TabIndex = 3
+        Me.Digit6Btn.Text = "6"
+        Me.Digit6Btn.UseVisualStyleBackColor = True
         '
-        'Button1
+        'Digit5Btn
         '
-        Me.Button1.Location = New System.Drawing.Point(157, 51)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(37, 30)
-        Me.Button1.TabIndex = 2
-        Me.Button1.Text = "5"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.Digit5Btn.Location = New System.Drawing.Point(157, 51)
+        Me.Digit5Btn.Name = "Digit5Btn"
+        Me.Digit5Btn.Size = New System.Drawing.Size(37, 30)
+        Me.Digit5Btn.TabIndex = 2
+        Me.Digit5Btn.Text = "5"
+        Me.Digit5Btn.UseVisualStyleBackColor = True
         '
-        'Button0
+        'Digit1Btn
         '
-        Me.Button0.Location = New System.Drawing.Point(114, 15)
-        Me.Button0.Name = "Button0"
-        Me.Button0.Size = New System.Drawing.Size(40, 30)
-        Me.Button0.TabIndex = 1
-        Me.Button0.Text = "1"
-        Me.Button0.UseVisualStyleBackColor = True
+        Me.Digit1Btn.Location = New System.Drawing.Point(114, 15)
+        Me.Digit1Btn.Name = "Digit1Btn"
+        Me.Digit1Btn.Size = New System.Drawing.Size(40, 30)
+        Me.Digit1Btn.TabIndex = 1
+        Me.Digit1Btn.Text = "1"
+        Me.Digit1Btn.UseVisualStyleBackColor = True
         '
         'CurrentColumns
         '
@@ -339,23 +339,23 @@ Partial Class CalcFrm
         Me.CurrentColumns.Size = New System.Drawing.Size(101, 134)
         Me.CurrentColumns.TabIndex = 0
         '
-        'Button16
+        'ApplyFormulaBtn
         '
-        Me.Button16.Location = New System.Drawing.Point(455, 214)
-        Me.Button16.Name = "Button16"
-        Me.Button16.Size = New System.Drawing.Size(154, 28)
-        Me.Button16.TabIndex = 6
-        Me.Button16.Text = "&Apply Formula"
-        Me.Button16.UseVisualStyleBackColor = True
+        Me.ApplyFormulaBtn.Location = New System.Drawing.Point(455, 214)
+        Me.ApplyFormulaBtn.Name = "ApplyFormulaBtn"
+        Me.ApplyFormulaBtn.Size = New System.Drawing.Size(154, 28)
+        Me.ApplyFormulaBtn.TabIndex = 6
+        Me.ApplyFormulaBtn.Text = "&Apply Formula"
+        Me.ApplyFormulaBtn.UseVisualStyleBackColor = True
         '
-        'Button17
+        'RecalculateBtn
         '
-        Me.Button17.Location = New System.Drawing.Point(456, 246)
-        Me.Button17.Name = "Button17"
-        Me.Button17.Size = New System.Drawing.Size(153, 24)
-        Me.Button17.TabIndex = 7
-        Me.Button17.Text = "Recalculate All Rows"
-        Me.Button17.UseVisualStyleBackColor = True
+        Me.RecalculateBtn.Location = New System.Drawing.Point(456, 246)
+        Me.RecalculateBtn.Name = "RecalculateBtn"
+        Me.RecalculateBtn.Size = New System.Drawing.Size(153, 24)
+        Me.RecalculateBtn.TabIndex = 7
+        Me.RecalculateBtn.Text = "Recalculate All Rows"
+        Me.RecalculateBtn.UseVisualStyleBackColor = True
         '
         'CalcFrm
         '
@@ -365,8 +365,8 @@ Partial Class CalcFrm
         Me.CancelButton = Me.Cancel_Button
         Me.ClientSize = New System.Drawing.Size(622, 313)
         Me.ControlBox = False
-        Me.Controls.Add(Me.Button17)
-        Me.Controls.Add(Me.Button16)
+        Me.Controls.Add(Me.RecalculateBtn)
+        Me.Controls.Add(Me.ApplyFormulaBtn)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.ColumnList)
@@ -395,25 +395,25 @@ Partial Class CalcFrm
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents CurrentColumns As System.Windows.Forms.ListBox
-    Friend WithEvents Button0 As System.Windows.Forms.Button
-    Friend WithEvents Button13 As System.Windows.Forms.Button
-    Friend WithEvents Button12 As System.Windows.Forms.Button
-    Friend WithEvents Button11 As System.Windows.Forms.Button
-    Friend WithEvents Button10 As System.Windows.Forms.Button
-    Friend WithEvents Button9 As System.Windows.Forms.Button
-    Friend WithEvents Button8 As System.Windows.Forms.Button
-    Friend WithEvents Button7 As System.Windows.Forms.Button
-    Friend WithEvents Button6 As System.Windows.Forms.Button
-    Friend WithEvents Button5 As System.Windows.Forms.Button
-    Friend WithEvents Button4 As System.Windows.Forms.Button
-    Friend WithEvents Button3 As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Digit1Btn As System.Windows.Forms.Button
+    Friend WithEvents DivideBtn As System.Windows.Forms.Button
+    Friend WithEvents TimesBtn As System.Windows.Forms.Button
+    Friend WithEvents MinusBtn As System.Windows.Forms.Button
+    Friend WithEvents PlusBtn As System.Windows.Forms.Button
+    Friend WithEvents Digit0Btn As System.Windows.Forms.Button
+    Friend WithEvents Digit2Btn As System.Windows.Forms.Button
+    Friend WithEvents Digit3Btn As System.Windows.Forms.Button
+    Friend WithEvents Digit4Btn As System.Windows.Forms.Button
+    Friend WithEvents Digit9Btn As System.Windows.Forms.Button
+    Friend WithEvents Digit8Btn As System.Windows.Forms.Button
+    Friend WithEvents Digit7Btn As System.Windows.Forms.Button
+    Friend WithEvents Digit6Btn As System.Windows.Forms.Button
+    Friend WithEvents Digit5Btn As System.Windows.Forms.Button
     Friend WithEvents BackBtn As System.Windows.Forms.Button
     Friend WithEvents PeriodBtn As System.Windows.Forms.Button
     Friend WithEvents ClearBtn As System.Windows.Forms.Button
-    Friend WithEvents Button15 As System.Windows.Forms.Button
-    Friend WithEvents Button14 As System.Windows.Forms.Button
-    Friend WithEvents Button16 As System.Windows.Forms.Button
-    Friend WithEvents Button17 As System.Windows.Forms.Button
+    Friend WithEvents CloseBracketBtn As System.Windows.Forms.Button
+    Friend WithEvents OpenBracketBtn As System.Windows.Forms.Button
+    Friend WithEvents ApplyFormulaBtn As System.Windows.Forms.Button
+    Friend WithEvents RecalculateBtn As System.Windows.Forms.Button
 End Class

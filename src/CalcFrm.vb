@@ -22,13 +22,13 @@ Partial Public Class CalcFrm
 
         Dim OutputArray(MainFrm.ColumnFormulas.Count - 1) As String
 
-        Dim e As Integer
+        Dim i As Integer
 
-        For Each Formula As String In MainFrm.ColumnFormulas.Keys
+        For Each sColumn As String In MainFrm.ColumnFormulas.Keys
             ' Key and formula are joined as "column|formula" so they move together through the
             ' sort, then are split apart below.
-            OutputArray(e) = Formula & "|" & MainFrm.ColumnFormulas.Item(Formula)
-            e += 1
+            OutputArray(i) = sColumn & "|" & MainFrm.ColumnFormulas.Item(sColumn)
+            i += 1
         Next
 
         cBubbleSort(OutputArray)
@@ -36,9 +36,9 @@ Partial Public Class CalcFrm
         ' Re-adding in sorted order is what gives ColumnFormulas its new order.
         MainFrm.ColumnFormulas.Clear()
 
-        For e = 0 To UBound(OutputArray)
+        For i = 0 To UBound(OutputArray)
             Dim FoundFormula() As String
-            FoundFormula = Split(OutputArray(e), "|")
+            FoundFormula = Split(OutputArray(i), "|")
 
             MainFrm.ColumnFormulas.Add(FoundFormula(0), FoundFormula(1))
         Next
@@ -49,7 +49,7 @@ Partial Public Class CalcFrm
         Me.Dispose()
     End Sub
 
-    Private Sub Dialog2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CalcFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         For Each Column As ColumnHeader In MainFrm.Grid1.Columns
             If Column.Tag = "Number" Or Column.Tag = "Money" Then
                 CurrentColumns.Items.Add(Column.Text)
@@ -65,12 +65,12 @@ Partial Public Class CalcFrm
         Segments.Add(FormulaBox.Text)
     End Sub
 
-    Private Sub Number_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button0.Click, Button1.Click, Button2.Click, Button3.Click, Button4.Click, Button5.Click, Button6.Click, Button7.Click, Button8.Click, Button9.Click
+    Private Sub Number_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Digit0Btn.Click, Digit1Btn.Click, Digit2Btn.Click, Digit3Btn.Click, Digit4Btn.Click, Digit5Btn.Click, Digit6Btn.Click, Digit7Btn.Click, Digit8Btn.Click, Digit9Btn.Click
         FormulaBox.Text = FormulaBox.Text & CType(sender, Button).Text
         Segments.Add(FormulaBox.Text)
     End Sub
 
-    Private Sub Operator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click, Button11.Click, Button12.Click, Button13.Click, Button14.Click, Button15.Click
+    Private Sub Operator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlusBtn.Click, MinusBtn.Click, TimesBtn.Click, DivideBtn.Click, OpenBracketBtn.Click, CloseBracketBtn.Click
         FormulaBox.Text = FormulaBox.Text & " " & CType(sender, Button).Text & " "
         Segments.Add(FormulaBox.Text)
     End Sub
@@ -149,7 +149,7 @@ Partial Public Class CalcFrm
         FormulaBox.Text = ""
     End Sub
 
-    Private Sub Apply_Formula(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
+    Private Sub Apply_Formula(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyFormulaBtn.Click
 
         ' Removing first keeps Add from failing on an existing key. An empty box just leaves the
         ' column without a formula.
@@ -165,7 +165,7 @@ Partial Public Class CalcFrm
 
     End Sub
 
-    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
+    Private Sub RecalculateBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RecalculateBtn.Click
 
         ' This is reset so the warning below reflects only this run.
         MainFrm.bCalcErrors = False

@@ -204,17 +204,17 @@ Public Class DialogTests
                 Dim calc As CalcFrm = dialog
                 calc.ColumnList.SelectedItem = "Total"
                 calc.CurrentColumns.SelectedItem = "Price"
-                calc.Button12.PerformClick()
-                calc.Button9.PerformClick()
+                calc.TimesBtn.PerformClick()
+                calc.Digit0Btn.PerformClick()
                 calc.BackBtn.PerformClick()
                 calc.CurrentColumns.SelectedItem = "Qty"
-                calc.Button10.PerformClick()
-                calc.Button0.PerformClick()
+                calc.PlusBtn.PerformClick()
+                calc.Digit1Btn.PerformClick()
                 calc.PeriodBtn.PerformClick()
-                calc.Button1.PerformClick()
+                calc.Digit5Btn.PerformClick()
                 Assert.Equal("Price * Qty + 1.5", calc.FormulaBox.Text)
-                calc.Button16.PerformClick()
-                calc.Button17.PerformClick()
+                calc.ApplyFormulaBtn.PerformClick()
+                calc.RecalculateBtn.PerformClick()
                 calc.OK_Button.PerformClick()
             End Sub, Reply(DialogResult.Yes), Reply(DialogResult.OK))
         Assert.Equal(" Price * Qty + 1.5 ", Main.ColumnFormulas("Total"))
