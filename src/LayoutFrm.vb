@@ -66,10 +66,10 @@ Public Class LayoutFrm
                     AddHandler MyTXT.TextChanged, New EventHandler(AddressOf Object_TextChange)
                     AddHandler MyTXT.LostFocus, New EventHandler(AddressOf Text_LostFocus)
                 Case "System.Windows.Forms.Label"
-                    Dim MyTXT As New Label
-                    SetProperties(MyTXT, sPairs, DE.Key)
-                    AddHandler MyTXT.DoubleClick, New EventHandler(AddressOf Label_MouseDoubleClick)
-                    MyTXT.Text = sPairs(5)
+                    Dim MyLabel As New Label
+                    SetProperties(MyLabel, sPairs, DE.Key)
+                    AddHandler MyLabel.DoubleClick, New EventHandler(AddressOf Label_MouseDoubleClick)
+                    MyLabel.Text = sPairs(5)
                 Case "System.Windows.Forms.GroupBox"
                     Dim MyLine As New GroupBox
                     SetProperties(MyLine, sPairs, DE.Key)
@@ -573,9 +573,9 @@ Public Class LayoutFrm
     End Sub
 
     Private Sub BoxBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BoxBtn.Click
-        Dim MyLine As New GroupBox
-        MyLine.Height = 100
-        SetDefaultAttributes(MyLine)
+        Dim MyBox As New GroupBox
+        MyBox.Height = 100
+        SetDefaultAttributes(MyBox)
     End Sub
     Private Sub AddLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddLabel.Click
         Dim MyLabel As New Label
@@ -588,12 +588,12 @@ Public Class LayoutFrm
         SetDefaultAttributes(MyLabel)
     End Sub
 
-    Private Sub ToolStripButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         CurrentObject.BringToFront()
 
     End Sub
 
-    Private Sub ToolStripButton2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         CurrentObject.SendToBack()
     End Sub
 

@@ -14,7 +14,7 @@ Partial Public Class MainFrm
         InitializeComponent()
     End Sub
 
-    Private Sub ImportToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportToolStripMenuItem.Click
+    Private Sub ImportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportToolStripMenuItem.Click
         ' Saves the open document first, because the import replaces the grid contents.
         If sFile <> "" Then
             SaveFile(Grid1)

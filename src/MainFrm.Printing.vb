@@ -8,13 +8,13 @@ Partial Public Class MainFrm : Inherits Form
     ''' resumes at the next row and page number.
     ''' </summary>
     Private Sub PreviewDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PreviewDocument.PrintPage
-        Dim font, font10 As Font
+        Dim font, cellFont As Font
         Dim topMargin, bottomMargin As Single
         Dim gfx As Graphics
         Dim column As ColumnHeader
         Dim sLine, sText As String
         Dim iLine, icolumn, iColWidth As Integer
-        Dim iColX, cx, IconSize As Single
+        Dim iColX, cx, ScreenDpi As Single
         Dim pen As System.Drawing.Pen
         Dim Point, Point1 As Drawing.Point
         Dim iLinesPerPage As Single = 0
@@ -34,24 +34,24 @@ Partial Public Class MainFrm : Inherits Form
         If bFiltered Then PrintGrid = TabControl1.TabPages(TabControl1.SelectedIndex).Controls("SearchList")
 
         font = New Font("Courier New", FontSize, FontStyle.Bold)    'Column headers and title font
-        font10 = New Font("Courier New", FontSize, FontStyle.Regular)   'Cell font
+        cellFont = New Font("Courier New", FontSize, FontStyle.Regular)   'Cell font
         ' Lines that fit between the margins, e.g. a 900-unit margin height with 15-unit lines
         ' gives 60 rows.
-        iLinesPerPage = e.MarginBounds.Height / font10.GetHeight(e.Graphics)
+        iLinesPerPage = e.MarginBounds.Height / cellFont.GetHeight(e.Graphics)
         ' Centres the title line vertically in the top margin, e.g. topMargin 100 and line height
         ' 15 gives 42.5.
-        ColHdrTop = topMargin / 2 - font10.GetHeight(e.Graphics) / 2
-        sSizeF = e.Graphics.MeasureString(ReportTitle, font10)
+        ColHdrTop = topMargin / 2 - cellFont.GetHeight(e.Graphics) / 2
+        sSizeF = e.Graphics.MeasureString(ReportTitle, cellFont)
         cx = ((e.MarginBounds.Width - sSizeF.Width) / 2) + iColX
         e.Graphics.DrawString(ReportTitle, font, Brushes.Black, cx, ColHdrTop, New StringFormat) 'Draw Report Title (black)
-        sSizeF = e.Graphics.MeasureString(Str(iPages), font10)
+        sSizeF = e.Graphics.MeasureString(Str(iPages), cellFont)
         cx = ((e.MarginBounds.Width - sSizeF.Width) / 2) + iColX
         ' Centres the page number in the strip below the bottom margin, e.g. page bottom 1100 and
         ' margin bottom 1000 gives 50 + 1000 - 7.5 = 1042.5.
-        ColHdrTop = (e.PageBounds.Bottom - bottomMargin) / 2 + bottomMargin - font10.GetHeight(e.Graphics) / 2
+        ColHdrTop = (e.PageBounds.Bottom - bottomMargin) / 2 + bottomMargin - cellFont.GetHeight(e.Graphics) / 2
         e.Graphics.DrawString(iPages, font, Brushes.Black, cx, ColHdrTop, New StringFormat)   'Draw page number (black)
-        gfx = PrintGrid.CreateGraphics() : IconSize = gfx.DpiX  'Get image to mimic screen 
-        colNumC = e.Graphics.DpiX / IconSize
+        gfx = PrintGrid.CreateGraphics() : ScreenDpi = gfx.DpiX  'Get image to mimic screen 
+        colNumC = e.Graphics.DpiX / ScreenDpi
         gfx.Dispose()
 
         ' Display position 0 is skipped. The inner loop finds the column shown at each position,
@@ -81,11 +81,11 @@ Partial Public Class MainFrm : Inherits Form
             End If
         Next
 
-        ColHdrTop = e.MarginBounds.Top - font10.GetHeight(e.Graphics)   'line just above the printed rows
+        ColHdrTop = e.MarginBounds.Top - cellFont.GetHeight(e.Graphics)   'line just above the printed rows
         If My.Settings.Bold_Headers Then      'Column header line 
             e.Graphics.DrawString(sLine, font, Brushes.Black, iColX, ColHdrTop, New StringFormat)
         Else                                'Or not bold
-            e.Graphics.DrawString(sLine, font10, Brushes.Black, iColX, ColHdrTop, New StringFormat)
+            e.Graphics.DrawString(sLine, cellFont, Brushes.Black, iColX, ColHdrTop, New StringFormat)
         End If
 
         While iLine < iLinesPerPage
@@ -110,7 +110,7 @@ Partial Public Class MainFrm : Inherits Form
             Else
 
                 ' The position comes from iLine, not iRecord, so skipped rows leave no gap.
-                yPos = topMargin + (iLine * font10.GetHeight(e.Graphics))
+                yPos = topMargin + (iLine * cellFont.GetHeight(e.Graphics))
 
                 sLine = Nothing : sText = Nothing
                 For icolumn = 1 To PrintGrid.Columns.Count - 1  'Set up row cells
@@ -133,15 +133,15 @@ Partial Public Class MainFrm : Inherits Form
 
                 ' Inactive (checked) rows print in red.
                 If ListItem.Checked Then
-                    e.Graphics.DrawString(sLine, font10, Brushes.Red, iColX, yPos, New StringFormat)
+                    e.Graphics.DrawString(sLine, cellFont, Brushes.Red, iColX, yPos, New StringFormat)
                 Else
-                    e.Graphics.DrawString(sLine, font10, Brushes.Black, iColX, yPos, New StringFormat)
+                    e.Graphics.DrawString(sLine, cellFont, Brushes.Black, iColX, yPos, New StringFormat)
                 End If
 
                 If My.Settings.Print_Lines Then
                     pen = New System.Drawing.Pen(Drawing.Color.Black, 1)
-                    Point = New Drawing.Point(e.MarginBounds.Left, yPos + font10.Height - 2)
-                    Point1 = New Drawing.Point(e.MarginBounds.Right, yPos + font10.Height - 2)
+                    Point = New Drawing.Point(e.MarginBounds.Left, yPos + cellFont.Height - 2)
+                    Point1 = New Drawing.Point(e.MarginBounds.Right, yPos + cellFont.Height - 2)
                     ' No rule is drawn under the Totals row.
                     If ListItem.Text <> "Totals" Then
                         e.Graphics.DrawLine(pen, Point, Point1)
@@ -162,7 +162,7 @@ Partial Public Class MainFrm : Inherits Form
         ' The page number carries over to the next PrintPage call.
         iPages += 1             ' Increment page number
         font.Dispose()
-        font10.Dispose()
+        cellFont.Dispose()
     End Sub
 #End Region
 
@@ -202,7 +202,7 @@ Partial Public Class MainFrm : Inherits Form
     ''' <summary>
     ''' Codes 1 to 5 set the document status text. Any other value leaves it unchanged.
     ''' </summary>
-    Public Sub UpdatePanels(ByVal bModifed As Integer)
+    Public Sub UpdatePanels(ByVal iStatus As Integer)
         Dim fileInfo As System.IO.FileInfo
 
         ' Nothing is updated until a file is set.
@@ -223,11 +223,11 @@ Partial Public Class MainFrm : Inherits Form
             ' One row is left out of the count, matching the Totals row the grid carries.
             RecordCountPanel.Text = CStr(Grid1.Items.Count - 1) & " records."
             ColumnCount.Text = CStr(Grid1.Columns.Count) & " columns."
-            If bModifed = 1 Then DocumentPanel.Text = "Document Modified"
-            If bModifed = 2 Then DocumentPanel.Text = "Document Saved"
-            If bModifed = 3 Then DocumentPanel.Text = "Document Opened"
-            If bModifed = 4 Then DocumentPanel.Text = "Document Error"
-            If bModifed = 5 Then DocumentPanel.Text = "Document Ready"
+            If iStatus = 1 Then DocumentPanel.Text = "Document Modified"
+            If iStatus = 2 Then DocumentPanel.Text = "Document Saved"
+            If iStatus = 3 Then DocumentPanel.Text = "Document Opened"
+            If iStatus = 4 Then DocumentPanel.Text = "Document Error"
+            If iStatus = 5 Then DocumentPanel.Text = "Document Ready"
         End If
     End Sub
 

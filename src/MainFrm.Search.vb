@@ -158,11 +158,11 @@ Partial Public Class MainFrm
         DocumentPanel.Text = "Document Modified"
     End Sub
     Public Sub Encrypt()
-        Const IntegerText = "vdclockfile"
-        Dim tcode, IntegerLen, tCodeLen As Integer
-        IntegerLen = Len(IntegerText) : tCodeLen = Len(LockPass) 'Get Length Of Key And VDC
+        Const KeyText = "vdclockfile"
+        Dim tcode, KeyLen, tCodeLen As Integer
+        KeyLen = Len(KeyText) : tCodeLen = Len(LockPass) 'Get Length Of Key And VDC
         For n = 1 To tCodeLen
-            tcode = Asc(Mid(IntegerText, n Mod IntegerLen - (IntegerLen * (n Mod IntegerLen = 0)), 1)) 'Get Text Letters
+            tcode = Asc(Mid(KeyText, n Mod KeyLen - (KeyLen * (n Mod KeyLen = 0)), 1)) 'Get Text Letters
             Mid(LockPass, n, 1) = Chr(Asc(Mid(LockPass, n, 1)) Xor tcode) 'Mix Texts
         Next
     End Sub
@@ -216,7 +216,7 @@ Partial Public Class MainFrm
             End If
         Next
     End Function
-    Private Sub DatabasePropertiesToolStripMenuItem_Click_2(sender As System.Object, e As System.EventArgs) Handles DatabasePropertiesToolStripMenuItem.Click
+    Private Sub DatabasePropertiesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DatabasePropertiesToolStripMenuItem.Click
         PropertiesFrm.ShowDialog()
     End Sub
     Private Sub ClearHighlighted()
@@ -234,7 +234,7 @@ Partial Public Class MainFrm
     Private Sub SpreadToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SpreadToolStripMenuItem.Click
         PrintOptions.ShowDialog()
     End Sub
-    Private Sub NewToolStripMenuItem_Click_1(sender As System.Object, e As System.EventArgs) Handles NewToolStripMenuItem.Click
+    Private Sub NewToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles NewToolStripMenuItem.Click
         NewFile()
     End Sub
     Private Sub EditActiveStatusToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EditActiveStatusToolStripMenuItem.Click

@@ -41,7 +41,7 @@ Partial Class PropertiesFrm
         Me.ToolStripLabel1 = New System.Windows.Forms.ToolStripLabel()
         Me.EntryOptionsBtn = New System.Windows.Forms.ToolStripButton()
         Me.Button1 = New System.Windows.Forms.Button()
-        Me.ListBox1 = New System.Windows.Forms.ListView()
+        Me.ColumnList = New System.Windows.Forms.ListView()
         Me.ColumnHeader1 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader2 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.Label1 = New System.Windows.Forms.Label()
@@ -209,26 +209,26 @@ Partial Class PropertiesFrm
         Me.Button1.Text = "Recalculate Totals"
         Me.Button1.UseVisualStyleBackColor = True
         '
-        'ListBox1
+        'ColumnList
         '
-        Me.ListBox1.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.ListBox1.BackColor = System.Drawing.Color.White
-        Me.ListBox1.CheckBoxes = True
-        Me.ListBox1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2})
-        Me.ListBox1.ForeColor = System.Drawing.Color.Black
-        Me.ListBox1.FullRowSelect = True
-        Me.ListBox1.GridLines = True
-        Me.ListBox1.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
-        Me.ListBox1.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.ListBox1.LabelWrap = False
-        Me.ListBox1.Location = New System.Drawing.Point(362, 7)
-        Me.ListBox1.MultiSelect = False
-        Me.ListBox1.Name = "ListBox1"
-        Me.ListBox1.Size = New System.Drawing.Size(350, 253)
-        Me.ListBox1.SmallImageList = Me.ImageList1
-        Me.ListBox1.TabIndex = 40
-        Me.ListBox1.UseCompatibleStateImageBehavior = False
-        Me.ListBox1.View = System.Windows.Forms.View.Details
+        Me.ColumnList.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.ColumnList.BackColor = System.Drawing.Color.White
+        Me.ColumnList.CheckBoxes = True
+        Me.ColumnList.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2})
+        Me.ColumnList.ForeColor = System.Drawing.Color.Black
+        Me.ColumnList.FullRowSelect = True
+        Me.ColumnList.GridLines = True
+        Me.ColumnList.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
+        Me.ColumnList.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.ColumnList.LabelWrap = False
+        Me.ColumnList.Location = New System.Drawing.Point(362, 7)
+        Me.ColumnList.MultiSelect = False
+        Me.ColumnList.Name = "ColumnList"
+        Me.ColumnList.Size = New System.Drawing.Size(350, 253)
+        Me.ColumnList.SmallImageList = Me.ImageList1
+        Me.ColumnList.TabIndex = 40
+        Me.ColumnList.UseCompatibleStateImageBehavior = False
+        Me.ColumnList.View = System.Windows.Forms.View.Details
         '
         'ColumnHeader1
         '
@@ -358,7 +358,7 @@ Partial Class PropertiesFrm
         Me.ClientSize = New System.Drawing.Size(720, 315)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.ListBox1)
+        Me.Controls.Add(Me.ColumnList)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.TableLayoutPanel1)
@@ -393,7 +393,7 @@ Partial Class PropertiesFrm
     Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
     Friend WithEvents EntryOptionsBtn As System.Windows.Forms.ToolStripButton
     Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents ListBox1 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnList As System.Windows.Forms.ListView
     Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
     Friend WithEvents Label1 As System.Windows.Forms.Label

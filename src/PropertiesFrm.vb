@@ -10,7 +10,7 @@ Public Class PropertiesFrm
         ' Key and value are both the column text. Update_Column_List looks entries up by value and
         ' Rename_Column by key, so the two must stay equal.
         MainFrm.TotaledColumns.Clear()
-        For Each litem In Me.ListBox1.Items
+        For Each litem In Me.ColumnList.Items
             If litem.Checked = True Then
                 MainFrm.TotaledColumns.Add(litem.Text, litem.Text)
             End If
@@ -40,24 +40,24 @@ Public Class PropertiesFrm
 
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Me.ListBox1.SelectedIndices.Count = 0 Then
+        If Me.ColumnList.SelectedIndices.Count = 0 Then
             Exit Sub
         End If
 
         If MsgBox("Is This A Number Column?", MsgBoxStyle.YesNo, "Column Type Question") = MsgBoxResult.Yes Then
             If MsgBox("Is This A Money Column?", MsgBoxStyle.YesNo, "Column Type Question Follow Up") = MsgBoxResult.Yes Then
-                MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Tag = "Money"
+                MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Tag = "Money"
             Else
-                MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Tag = "Number"
+                MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Tag = "Number"
             End If
         Else
             If MsgBox("Ok.  Will It Hold Pictures?", MsgBoxStyle.YesNo, "Column Type Question Follow Up") = MsgBoxResult.Yes Then
-                MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Tag = "Picture"
+                MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Tag = "Picture"
             Else
                 If MsgBox("Ok.  A Text Column.  Will It Hold Date Values?", MsgBoxStyle.YesNo, "Column Type Question Follow Up") = MsgBoxResult.Yes Then
-                    MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Tag = "Date"
+                    MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Tag = "Date"
                 Else
-                    MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Tag = "Text"
+                    MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Tag = "Text"
                 End If
 
             End If
@@ -65,7 +65,7 @@ Public Class PropertiesFrm
 
         MainFrm.Update_Header_Props()
 
-        MsgBox("Type changed to " & MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Tag)
+        MsgBox("Type changed to " & MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Tag)
 
     End Sub
 
@@ -74,7 +74,7 @@ Public Class PropertiesFrm
         Dim column As String
         Dim index As Integer
 
-        If Me.ListBox1.SelectedIndices.Count = 0 Then
+        If Me.ColumnList.SelectedIndices.Count = 0 Then
             Exit Sub
         End If
 
@@ -85,16 +85,16 @@ Public Class PropertiesFrm
         ' The position is read before the header is removed. Each row's cell at that position is
         ' then dropped, so the remaining cells stay under their headers. Columns.Item looks up the
         ' header key, which Add(colname, colname) sets equal to the text shown in the list.
-        index = MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index
-        MainFrm.Grid1.Columns.RemoveByKey(ListBox1.SelectedItems(0).Text)
+        index = MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Index
+        MainFrm.Grid1.Columns.RemoveByKey(ColumnList.SelectedItems(0).Text)
         For Each itm In MainFrm.Grid1.Items
             itm.SubItems.RemoveAt(index)
         Next
 
-        MainFrm.LayoutElements.Remove(ListBox1.SelectedItems(0).Text)
+        MainFrm.LayoutElements.Remove(ColumnList.SelectedItems(0).Text)
 
-        If MainFrm.ColumnFormulas.ContainsKey(ListBox1.SelectedItems(0).Text) Then
-            MainFrm.ColumnFormulas.Remove(ListBox1.SelectedItems(0).Text)
+        If MainFrm.ColumnFormulas.ContainsKey(ColumnList.SelectedItems(0).Text) Then
+            MainFrm.ColumnFormulas.Remove(ColumnList.SelectedItems(0).Text)
         End If
 
         'Now remove any formulas that use this column
@@ -102,7 +102,7 @@ REMOVED:
         ' Removing an entry breaks this enumeration, so the scan starts over after each removal. A
         ' formula counts as using the column only when the name has a space on each side.
         For Each column In MainFrm.ColumnFormulas.Keys
-            If InStr(MainFrm.ColumnFormulas.Item(column), " " & ListBox1.SelectedItems(0).Text & " ") Then
+            If InStr(MainFrm.ColumnFormulas.Item(column), " " & ColumnList.SelectedItems(0).Text & " ") Then
                 MainFrm.ColumnFormulas.Remove(column)
                 GoTo REMOVED
             End If
@@ -180,7 +180,7 @@ REMOVED:
         Dim head As ColumnHeader
         Dim item As ListViewItem
 
-        Me.ListBox1.Items.Clear()
+        Me.ColumnList.Items.Clear()
 
         For Each head In MainFrm.Grid1.Columns
             ' The first grid column is never listed, so it cannot be deleted, renamed, retyped or
@@ -198,11 +198,11 @@ REMOVED:
                 item.Checked = False
             End If
 
-            Me.ListBox1.Items.Add(item)
+            Me.ColumnList.Items.Add(item)
 Skip:
         Next
 
-        For Each i In Me.ListBox1.Items
+        For Each i In Me.ColumnList.Items
             Select Case i.SubItems(1).Text()
                 Case "Date"
                     i.ImageKey = "Date"
@@ -228,7 +228,7 @@ Skip:
     End Sub
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
-        If Me.ListBox1.SelectedIndices.Count = 0 Then
+        If Me.ColumnList.SelectedIndices.Count = 0 Then
             Exit Sub
         End If
 
@@ -237,7 +237,7 @@ Skip:
                 Dim temp As String
                 Dim i As Object
 
-                MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Tag = "Money"
+                MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Tag = "Money"
 
                 For Each i In MainFrm.Grid1.Items
                     ' From here to the end of this handler, a failing statement is skipped and the
@@ -246,53 +246,53 @@ Skip:
 
                     ' A zero cell skips the cents conversion and is only formatted. The comparison
                     ' converts the text to a number.
-                    If i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text = 0 Then
+                    If i.SubItems(MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Index).Text = 0 Then
                         GoTo Skip
                     End If
 
                     ' A cell that already has a decimal point is only formatted.
-                    If InStr(1, i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text, ".") > 0 Then
+                    If InStr(1, i.SubItems(MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Index).Text, ".") > 0 Then
                         GoTo Skip
                     End If
 
-                    If Len(Trim(i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text)) > 2 Then
-                        temp = i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text
+                    If Len(Trim(i.SubItems(MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Index).Text)) > 2 Then
+                        temp = i.SubItems(MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Index).Text
                         ' Digits without a decimal point are read as cents: "1250" becomes "12.50"
                         ' and then "$12.50" under a US culture. Two characters or fewer get ".00"
                         ' appended, so "12" becomes "12.00". FormatCurrency uses the current
                         ' culture.
-                        temp = Strings.Left(temp, Len(i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text) - 2) & "." & Strings.Right(i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text, 2)
-                        i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text = temp
+                        temp = Strings.Left(temp, Len(i.SubItems(MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Index).Text) - 2) & "." & Strings.Right(i.SubItems(MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Index).Text, 2)
+                        i.SubItems(MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Index).Text = temp
                     Else
-                        i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text = i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text & ".00"
+                        i.SubItems(MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Index).Text = i.SubItems(MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Index).Text & ".00"
                     End If
 Skip:
-                    i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text = FormatCurrency(i.SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text, 2)
+                    i.SubItems(MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Index).Text = FormatCurrency(i.SubItems(MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Index).Text, 2)
 
                 Next
             Else
                 ' Only the Money choice rewrites existing cells. Every other type leaves the cell
                 ' text as it is.
-                MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Tag = "Number"
+                MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Tag = "Number"
             End If
         Else
             If MsgBox("Ok.  Will It Hold Pictures?", MsgBoxStyle.YesNo, "Column Type Question Follow Up") = MsgBoxResult.Yes Then
-                MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Tag = "Picture"
+                MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Tag = "Picture"
             Else
                 If MsgBox("Ok.  A Text Column.  Will It Hold Date Values?", MsgBoxStyle.YesNo, "Column Type Question Follow Up") = MsgBoxResult.Yes Then
-                    MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Tag = "Date"
+                    MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Tag = "Date"
                 Else
-                    MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Tag = "Text"
+                    MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Tag = "Text"
                 End If
 
             End If
         End If
 
-        If MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Tag = "Number" Or MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Tag = "Money" Then
+        If MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Tag = "Number" Or MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Tag = "Money" Then
             ' The Totals row cell is reset to suit the new type. It is not recalculated here.
-            MainFrm.Grid1.Items("Totals").SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text = "0"
+            MainFrm.Grid1.Items("Totals").SubItems(MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Index).Text = "0"
         Else
-            MainFrm.Grid1.Items("Totals").SubItems(MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Index).Text = ""
+            MainFrm.Grid1.Items("Totals").SubItems(MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Index).Text = ""
         End If
 
 
@@ -306,7 +306,7 @@ Skip:
         Dim findstring As String
         Dim column As String
 
-        If Me.ListBox1.SelectedIndices.Count = 0 Then
+        If Me.ColumnList.SelectedIndices.Count = 0 Then
             Exit Sub
         End If
 
@@ -314,7 +314,7 @@ Skip:
         ' header text, stay in place.
         On Error GoTo nocan
 
-        If MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Tag = "Picture" Then
+        If MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Tag = "Picture" Then
             MsgBox("Picture columns cannot be renamed.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -329,24 +329,24 @@ Skip:
         End If
         newname = Replace(newname, " ", "_")
         ' The same name again renames nothing; the formula loop below would never end.
-        If newname = ListBox1.SelectedItems(0).Text Then Exit Sub
+        If newname = ColumnList.SelectedItems(0).Text Then Exit Sub
 
         ' Only the header text changes here. The list item still holds the old name, and the steps
         ' below use it as the old key until the list is refreshed at the end.
-        MainFrm.Grid1.Columns.Item(ListBox1.SelectedItems(0).Text).Text = newname
+        MainFrm.Grid1.Columns.Item(ColumnList.SelectedItems(0).Text).Text = newname
 
         Me.Cursor = Cursors.WaitCursor
 
-        If MainFrm.LayoutElements.ContainsKey(ListBox1.SelectedItems(0).Text) Then
+        If MainFrm.LayoutElements.ContainsKey(ColumnList.SelectedItems(0).Text) Then
             ' Moves the entry from the old name to the new one, as is done for the formula below.
-            findstring = MainFrm.LayoutElements.Item(ListBox1.SelectedItems(0).Text)
-            MainFrm.LayoutElements.Remove(ListBox1.SelectedItems(0).Text)
+            findstring = MainFrm.LayoutElements.Item(ColumnList.SelectedItems(0).Text)
+            MainFrm.LayoutElements.Remove(ColumnList.SelectedItems(0).Text)
             MainFrm.LayoutElements.Add(newname, findstring)
         End If
 
-        If MainFrm.ColumnFormulas.ContainsKey(ListBox1.SelectedItems(0).Text) Then
-            findstring = MainFrm.ColumnFormulas(ListBox1.SelectedItems(0).Text)
-            MainFrm.ColumnFormulas.Remove(ListBox1.SelectedItems(0).Text)
+        If MainFrm.ColumnFormulas.ContainsKey(ColumnList.SelectedItems(0).Text) Then
+            findstring = MainFrm.ColumnFormulas(ColumnList.SelectedItems(0).Text)
+            MainFrm.ColumnFormulas.Remove(ColumnList.SelectedItems(0).Text)
             MainFrm.ColumnFormulas.Add(newname, findstring)
         End If
 
@@ -357,15 +357,15 @@ reloop:
         ' the formulas being changed. It ends once a full pass finds no formula containing the old
         ' name.
         For Each column In MainFrm.ColumnFormulas.Keys
-            If InStr(MainFrm.ColumnFormulas(column), " " & ListBox1.SelectedItems(0).Text & " ") Then
-                temp = Replace(MainFrm.ColumnFormulas(column), " " & ListBox1.SelectedItems(0).Text & " ", " " & newname & " ")
+            If InStr(MainFrm.ColumnFormulas(column), " " & ColumnList.SelectedItems(0).Text & " ") Then
+                temp = Replace(MainFrm.ColumnFormulas(column), " " & ColumnList.SelectedItems(0).Text & " ", " " & newname & " ")
                 MainFrm.ColumnFormulas.Item(column) = temp
                 GoTo reloop
             End If
         Next
 
-        If MainFrm.TotaledColumns.ContainsKey(ListBox1.SelectedItems(0).Text) Then
-            MainFrm.TotaledColumns.Remove(ListBox1.SelectedItems(0).Text)
+        If MainFrm.TotaledColumns.ContainsKey(ColumnList.SelectedItems(0).Text) Then
+            MainFrm.TotaledColumns.Remove(ColumnList.SelectedItems(0).Text)
             MainFrm.TotaledColumns.Add(newname, newname)
         End If
 
@@ -386,25 +386,25 @@ nocan:
     End Sub
 
     Private Sub EntryOptionsBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EntryOptionsBtn.Click
-        If Me.ListBox1.SelectedItems.Count = 0 Then
+        If Me.ColumnList.SelectedItems.Count = 0 Then
             Exit Sub
         End If
 
         ' Set to the selected column's text just before the entry options dialog opens.
-        EntryColumn = ListBox1.SelectedItems(0).Text
+        EntryColumn = ColumnList.SelectedItems(0).Text
 
         EntryOptionsFrm.ShowDialog()
 
     End Sub
 
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim litem As ListViewItem
 
         ' This is the same rebuild as OK, so the checked columns are committed to MainFrm even if
         ' the dialog is cancelled afterwards.
         MainFrm.TotaledColumns.Clear()
-        For Each litem In Me.ListBox1.Items
+        For Each litem In Me.ColumnList.Items
             If litem.Checked = True Then
                 MainFrm.TotaledColumns.Add(litem.Text, litem.Text)
             End If

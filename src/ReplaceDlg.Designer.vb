@@ -27,8 +27,8 @@ Partial Class ReplaceDlg
         Me.CaseChk = New System.Windows.Forms.CheckBox()
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
-        Me.updateBtn = New System.Windows.Forms.ToolStripButton()
-        Me.homeBtn = New System.Windows.Forms.ToolStripButton()
+        Me.ReplaceSelectedBtn = New System.Windows.Forms.ToolStripButton()
+        Me.ReplaceEverywhereBtn = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripLabel1 = New System.Windows.Forms.ToolStripLabel()
         Me.SearchBox = New System.Windows.Forms.ToolStripTextBox()
@@ -64,7 +64,7 @@ Partial Class ReplaceDlg
         Me.ToolStrip1.AutoSize = False
         Me.ToolStrip1.Dock = System.Windows.Forms.DockStyle.Left
         Me.ToolStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripSeparator1, Me.updateBtn, Me.homeBtn, Me.ToolStripSeparator5, Me.ToolStripLabel1, Me.SearchBox, Me.ToolStripSeparator2, Me.ToolStripLabel2, Me.ReplaceBox})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripSeparator1, Me.ReplaceSelectedBtn, Me.ReplaceEverywhereBtn, Me.ToolStripSeparator5, Me.ToolStripLabel1, Me.SearchBox, Me.ToolStripSeparator2, Me.ToolStripLabel2, Me.ReplaceBox})
         Me.ToolStrip1.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.VerticalStackWithOverflow
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
@@ -78,27 +78,27 @@ Partial Class ReplaceDlg
         Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
         Me.ToolStripSeparator1.Size = New System.Drawing.Size(142, 6)
         '
-        'updateBtn
+        'ReplaceSelectedBtn
         '
-        Me.updateBtn.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.updateBtn.Image = CType(resources.GetObject("updateBtn.Image"), System.Drawing.Image)
-        Me.updateBtn.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.updateBtn.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.updateBtn.Name = "updateBtn"
-        Me.updateBtn.Padding = New System.Windows.Forms.Padding(0, 2, 0, 0)
-        Me.updateBtn.Size = New System.Drawing.Size(142, 22)
-        Me.updateBtn.Text = "Replace In Selected"
-        Me.updateBtn.ToolTipText = "Replace In Selected Column"
+        Me.ReplaceSelectedBtn.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ReplaceSelectedBtn.Image = CType(resources.GetObject("ReplaceSelectedBtn.Image"), System.Drawing.Image)
+        Me.ReplaceSelectedBtn.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.ReplaceSelectedBtn.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ReplaceSelectedBtn.Name = "ReplaceSelectedBtn"
+        Me.ReplaceSelectedBtn.Padding = New System.Windows.Forms.Padding(0, 2, 0, 0)
+        Me.ReplaceSelectedBtn.Size = New System.Drawing.Size(142, 22)
+        Me.ReplaceSelectedBtn.Text = "Replace In Selected"
+        Me.ReplaceSelectedBtn.ToolTipText = "Replace In Selected Column"
         '
-        'homeBtn
+        'ReplaceEverywhereBtn
         '
-        Me.homeBtn.Image = CType(resources.GetObject("homeBtn.Image"), System.Drawing.Image)
-        Me.homeBtn.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.homeBtn.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.homeBtn.Name = "homeBtn"
-        Me.homeBtn.Size = New System.Drawing.Size(142, 20)
-        Me.homeBtn.Text = "Replace Everywhere"
-        Me.homeBtn.ToolTipText = "Navigate To First Record"
+        Me.ReplaceEverywhereBtn.Image = CType(resources.GetObject("ReplaceEverywhereBtn.Image"), System.Drawing.Image)
+        Me.ReplaceEverywhereBtn.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.ReplaceEverywhereBtn.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ReplaceEverywhereBtn.Name = "ReplaceEverywhereBtn"
+        Me.ReplaceEverywhereBtn.Size = New System.Drawing.Size(142, 20)
+        Me.ReplaceEverywhereBtn.Text = "Replace Everywhere"
+        Me.ReplaceEverywhereBtn.ToolTipText = "Navigate To First Record"
         '
         'ToolStripSeparator5
         '
@@ -173,9 +173,9 @@ Partial Class ReplaceDlg
     Friend WithEvents CaseChk As System.Windows.Forms.CheckBox
     Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents updateBtn As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ReplaceSelectedBtn As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents homeBtn As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ReplaceEverywhereBtn As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
     Friend WithEvents SearchBox As System.Windows.Forms.ToolStripTextBox
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator

@@ -13,7 +13,7 @@ Public Class ReplaceDlg
             End If
         Next
     End Sub
-    Private Sub updateBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles updateBtn.Click
+    Private Sub ReplaceSelectedBtn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReplaceSelectedBtn.Click
 
         If Me.ListBox1.Text = Nothing Then
             Exit Sub
@@ -38,7 +38,7 @@ Public Class ReplaceDlg
         Next
     End Sub
 
-    Private Sub homeBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles homeBtn.Click
+    Private Sub ReplaceEverywhereBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReplaceEverywhereBtn.Click
 
         If Me.ListBox1.Text = Nothing Then
             Exit Sub

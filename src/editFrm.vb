@@ -7,11 +7,11 @@ Public Class editFrm
     Dim CurrentIndex As Integer
     Dim sBox As Control
 
-    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub editFrm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Me.Dispose()
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub editFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' With no selection, editing starts at index 0.
         If MainFrm.Grid1.SelectedItems.Count > 0 Then
             CurrentIndex = MainFrm.Grid1.SelectedItems(0).Index
@@ -112,8 +112,8 @@ Public Class editFrm
         For Each ctrl As Control In FlowLayoutPanel1.Controls
             If ctrl.GetType.ToString.Contains("Text") Or ctrl.GetType.ToString.Contains("ComboBox") Then
                 If ctrl.Tag <> "Index" Then
-                    Dim AddMoney As Boolean = (MainFrm.Grid1.Columns.Item(CStr(ctrl.Tag)).Tag = "Number" Or MainFrm.Grid1.Columns.Item(CStr(ctrl.Tag)).Tag = "Money")
-                    If AddMoney Then
+                    Dim bNumeric As Boolean = (MainFrm.Grid1.Columns.Item(CStr(ctrl.Tag)).Tag = "Number" Or MainFrm.Grid1.Columns.Item(CStr(ctrl.Tag)).Tag = "Money")
+                    If bNumeric Then
                         ' Empty number and money boxes become 0 so the row calculation and totals
                         ' get a number.
                         If ctrl.Text = vbNullString Then ctrl.Text = 0

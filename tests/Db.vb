@@ -33,7 +33,7 @@ Public Module Db
                     properties.AddColumnBtn.PerformClick()
                 Next
                 ' Number and Money columns get running totals.
-                For Each column As ListViewItem In properties.ListBox1.Items
+                For Each column As ListViewItem In properties.ColumnList.Items
                     column.Checked = column.SubItems(1).Text = "Number" Or column.SubItems(1).Text = "Money"
                 Next
                 properties.OK_Button.PerformClick()

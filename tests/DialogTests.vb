@@ -9,7 +9,7 @@ Public Class DialogTests
     End Function
 
     Private Shared Sub SelectColumn(ByVal properties As PropertiesFrm, ByVal sColumn As String)
-        For Each item As ListViewItem In properties.ListBox1.Items
+        For Each item As ListViewItem In properties.ColumnList.Items
             item.Selected = item.Text = sColumn
         Next
     End Sub
@@ -69,7 +69,7 @@ Public Class DialogTests
         Run(Sub() Main.Grid1.Items(1).Checked = True)
         Run(Sub() Main.Properties.PerformClick(),
             InProperties(Sub(properties)
-                             properties.ListBox1.Items(1).Checked = False
+                             properties.ColumnList.Items(1).Checked = False
                              properties.Button1.PerformClick()
                          End Sub))
         Assert.Equal("Totals|0|0|$1.50|0", Rows().Last())

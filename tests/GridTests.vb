@@ -122,11 +122,11 @@ Public Class GridTests
                 replace.ListBox1.SelectedItem = "Name"
                 replace.SearchBox.Text = "red"
                 replace.ReplaceBox.Text = "Green"
-                replace.updateBtn.PerformClick()
+                replace.ReplaceSelectedBtn.PerformClick()
                 replace.CaseChk.Checked = True
                 replace.SearchBox.Text = "Red"
                 replace.ReplaceBox.Text = "Ripe"
-                replace.homeBtn.PerformClick()
+                replace.ReplaceEverywhereBtn.PerformClick()
                 replace.Close()
             End Sub)
         Assert.Equal({"1|Green Apple|red", "2|Pear|Ripe pear", "Totals||"}, Rows())
