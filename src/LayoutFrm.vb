@@ -1,5 +1,5 @@
 Public Class LayoutFrm
-    Private Const GridInTwips = 10
+    Private Const GridSize = 10
     Private CurrentIndex As Integer
     Private XOffset As Integer
     Private YOffset As Integer
@@ -208,8 +208,8 @@ Public Class LayoutFrm
             If Snap.Checked Then
                 ' Rounds to the nearest 10 px. Math.Round rounds halves to even: cursor 137 with
                 ' offset 4 gives 13.3, so 130; a value of 125 gives 12.5, so 120, not 130.
-                theControl.Left = Math.Round((aCurPos.X - XOffset) / 10) * 10
-                theControl.Top = Math.Round((aCurPos.Y - YOffset) / 10) * 10
+                theControl.Left = Math.Round((aCurPos.X - XOffset) / GridSize) * GridSize
+                theControl.Top = Math.Round((aCurPos.Y - YOffset) / GridSize) * GridSize
             Else
                 theControl.Left = aCurPos.X - XOffset
                 theControl.Top = aCurPos.Y - YOffset
@@ -242,9 +242,9 @@ Public Class LayoutFrm
             ' and height stay positive.
             If aCurPos.X > theControl.Left And aCurPos.Y > theControl.Top Then
                 If Snap.Checked Then
-                    theControl.Width = Math.Round((aCurPos.X - theControl.Left) / 10) * 10
+                    theControl.Width = Math.Round((aCurPos.X - theControl.Left) / GridSize) * GridSize
                     ' Lines keep their height of 2, so the load code still treats them as lines.
-                    If theControl.Tag <> "Line" Then theControl.Height = Math.Round((aCurPos.Y - theControl.Top) / 10) * 10
+                    If theControl.Tag <> "Line" Then theControl.Height = Math.Round((aCurPos.Y - theControl.Top) / GridSize) * GridSize
                 Else
                     theControl.Width = aCurPos.X - theControl.Left
                     If theControl.Tag <> "Line" Then theControl.Height = aCurPos.Y - theControl.Top
@@ -417,8 +417,7 @@ Public Class LayoutFrm
 
     Private Sub UpdateRecordBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateRecordBtn.Click
         MainFrm.bCalcErrors = False
-        Dim MyRow As New ListViewItem
-        MyRow = MainFrm.Grid1.Items.Item(CurrentIndex)
+        Dim MyRow As ListViewItem = MainFrm.Grid1.Items.Item(CurrentIndex)
         If MyRow.Text = "Totals" Then Exit Sub
         'Update totals
         MainFrm.UpdateTotals(MainFrm.Grid1, MyRow, False)
@@ -598,32 +597,32 @@ Public Class LayoutFrm
     End Sub
 
     Private Sub LayoutFrm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        ' Arrow keys 37 to 40 move the selected control by 10 px with snap on, the same step as
+        ' The arrow keys move the selected control by 10 px with snap on, the same step as
         ' drag snapping, or by 1 px with snap off. KeyPreview lets the form see these keys first.
         ' On a locked form the keys are left to the box being typed in.
         If LockButton.Checked Then Exit Sub
         Select Case e.KeyValue
-            Case 40
+            Case Keys.Down
                 If Snap.Checked Then
-                    CurrentObject.Top = CurrentObject.Top + GridInTwips
+                    CurrentObject.Top = CurrentObject.Top + GridSize
                 Else
                     CurrentObject.Top = CurrentObject.Top + 1
                 End If
-            Case 38
+            Case Keys.Up
                 If Snap.Checked Then
-                    CurrentObject.Top = CurrentObject.Top - GridInTwips
+                    CurrentObject.Top = CurrentObject.Top - GridSize
                 Else
                     CurrentObject.Top = CurrentObject.Top - 1
                 End If
-            Case 37
+            Case Keys.Left
                 If Snap.Checked Then
-                    CurrentObject.Left = CurrentObject.Left - GridInTwips
+                    CurrentObject.Left = CurrentObject.Left - GridSize
                 Else
                     CurrentObject.Left = CurrentObject.Left - 1
                 End If
-            Case 39
+            Case Keys.Right
                 If Snap.Checked Then
-                    CurrentObject.Left = CurrentObject.Left + GridInTwips
+                    CurrentObject.Left = CurrentObject.Left + GridSize
                 Else
                     CurrentObject.Left = CurrentObject.Left + 1
                 End If

@@ -114,7 +114,6 @@ REMOVED:
     Private Sub Add_Column(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddBtn.Click
         Dim itm As ListViewItem
         Dim colname As String
-        itm = New ListViewItem()
 
         colname = InputBox("Enter Column Name")
 
@@ -416,7 +415,6 @@ nocan:
     Private Sub AddColumnBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddColumnBtn.Click
         Dim itm As ListViewItem
         Dim colname As String
-        itm = New ListViewItem()
 
         colname = Me.ColumnTxt.Text
 
@@ -434,19 +432,16 @@ nocan:
 
         MainFrm.Grid1.Columns.Add(colname, colname)
 
-        Dim column_type As Boolean
-        column_type = True
-
         ' Takes the first checked radio button. RadioButton1 (Text) starts checked.
-        If column_type = Me.RadioButton1.Checked Then
+        If Me.RadioButton1.Checked Then
             MainFrm.Grid1.Columns.Item(colname).Tag = "Text"
-        ElseIf column_type = Me.RadioButton2.Checked Then
+        ElseIf Me.RadioButton2.Checked Then
             MainFrm.Grid1.Columns.Item(colname).Tag = "Number"
-        ElseIf column_type = Me.RadioButton3.Checked Then
+        ElseIf Me.RadioButton3.Checked Then
             MainFrm.Grid1.Columns.Item(colname).Tag = "Money"
-        ElseIf column_type = Me.RadioButton4.Checked Then
+        ElseIf Me.RadioButton4.Checked Then
             MainFrm.Grid1.Columns.Item(colname).Tag = "Picture"
-        ElseIf column_type = Me.RadioButton5.Checked Then
+        ElseIf Me.RadioButton5.Checked Then
             MainFrm.Grid1.Columns.Item(colname).Tag = "Date"
         End If
 

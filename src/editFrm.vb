@@ -37,7 +37,7 @@ Public Class editFrm
             ' and Closed.
             If InStr(MainFrm.EntryOptions(col.Text), "|LIST|") <> 0 Then
                 Dim cBox As New ComboBox
-                If Not MainFrm.EntryOptions.ContainsKey((col.Text)) Then Exit Sub
+                If Not MainFrm.EntryOptions.ContainsKey(col.Text) Then Exit Sub
                 Dim ListOptions As String() = Split(MainFrm.EntryOptions(col.Text), "|")
                 For i = 2 To UBound(ListOptions)
                     cBox.Items.Add(ListOptions(i))
@@ -99,7 +99,7 @@ Public Class editFrm
         Dim ListItem As New ListViewItem
         If bAdd Then
             MainFrm.sIndexKey += 1
-            ListItem.Text = (MainFrm.sIndexKey)
+            ListItem.Text = MainFrm.sIndexKey
             MainFrm.Grid1.Items.Add(ListItem)
         Else
             ListItem = MainFrm.Grid1.Items(CurrentIndex)
@@ -122,12 +122,12 @@ Public Class editFrm
                         ' Subitems are appended in box order, which follows column order, after
                         ' the item's Text fills the first column.
                         ListItem.SubItems.Add(Trim(ctrl.Text))
-                        If MainFrm.EntryOptions.ContainsKey((ctrl.Tag)) Then
+                        If MainFrm.EntryOptions.ContainsKey(ctrl.Tag) Then
                             ' Store the value just entered as the column's last serial, so the
                             ' next clear offers one more. Entering 7 stores "Col|SERIAL|7" and the
                             ' box then shows 8. This must run before the box is cleared below.
                             If InStr(MainFrm.EntryOptions(ctrl.Tag), "|SERIAL|") Then
-                                MainFrm.EntryOptions.Remove((ctrl.Tag))
+                                MainFrm.EntryOptions.Remove(ctrl.Tag)
                                 MainFrm.EntryOptions.Add(ctrl.Tag, ctrl.Tag & "|SERIAL|" & ctrl.Text)
                             End If
                         End If
@@ -201,17 +201,17 @@ Public Class editFrm
         If MainFrm.Grid1.Columns.Item(sender.Tag).Tag = "Money" Then sBox = sender
     End Sub
     Private Sub TextBox_KeyDown(ByVal sender As TextBox, ByVal e As System.Windows.Forms.KeyEventArgs)
-        If e.KeyValue = 40 Then ' down Arrow
+        If e.KeyValue = Keys.Down Then
             FlowLayoutPanel1.SelectNextControl(sender, True, True, True, True)
         End If
-        If e.KeyValue = 38 Then ' back up Arrow
+        If e.KeyValue = Keys.Up Then
             FlowLayoutPanel1.SelectNextControl(sender, False, True, True, True)
         End If
-        If e.KeyValue = 13 And MainFrm.Grid1.Columns.Item(CStr(sender.Tag)).Index < MainFrm.Grid1.Columns.Count - 1 Then ' proceed to next box
+        If e.KeyValue = Keys.Enter And MainFrm.Grid1.Columns.Item(CStr(sender.Tag)).Index < MainFrm.Grid1.Columns.Count - 1 Then ' proceed to next box
             FlowLayoutPanel1.SelectNextControl(sender, True, True, True, True)
         End If
         ' Enter in the box for the final column records the entry.
-        If e.KeyValue = 13 And MainFrm.Grid1.Columns.Item(CStr(sender.Tag)).Index = MainFrm.Grid1.Columns.Count - 1 Then ' last box hit enter so record new entry
+        If e.KeyValue = Keys.Enter And MainFrm.Grid1.Columns.Item(CStr(sender.Tag)).Index = MainFrm.Grid1.Columns.Count - 1 Then ' last box hit enter so record new entry
             AddRecord_Click(sender, e)
             NewRecord_Click(sender, e)
         End If
